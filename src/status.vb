@@ -1,0 +1,6 @@
+''' <summary>
+''' Has no code of its own; everything is in the designer layout.
+''' </summary>
+Public Class status
+
+End Class
