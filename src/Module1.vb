@@ -56,6 +56,8 @@ Module Module1
     ''' Blocks the calling thread for the given milliseconds; on the UI thread the windows stop
     ''' repainting.
     ''' </summary>
-    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal _
+    Public Sub Sleep(ByVal _
                  dwMilliseconds As Integer)
+        System.Threading.Thread.Sleep(dwMilliseconds)
+    End Sub
 End Module

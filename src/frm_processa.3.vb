@@ -244,7 +244,7 @@ Partial Public Class frm_processa
             frm_estatisticas.es.Columns.RemoveAt(3)
         End If
         posi = 1
-        sli.Value = 1 : tcorrido = Timer
+        sli.Value = 1 : tcorrido = DateAndTime.Timer
 
         tcorre = 0 : e_encontrou = 0 : parar = False
 
@@ -277,7 +277,7 @@ Partial Public Class frm_processa
         dd_web = dd_web + "vl_tamanho=" + tamanhototal.Text + "&"
         dd_web = dd_web + "vl_versao=" + "15"
 
-        frm_menu.w_banco.Navigate(dd_web,,, sHeaders)
+        frm_menu.w_banco.Navigate(dd_web, Nothing, Nothing, sHeaders)
 
         If frm_buscadores.cklocal.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
 
@@ -405,7 +405,7 @@ Partial Public Class frm_processa
 
             corrido.Text = ""
             ' Adding 0.1 keeps the elapsed time above zero for the divisions below.
-            tcorre = Timer - tcorrido + 0.1
+            tcorre = DateAndTime.Timer - tcorrido + 0.1
             If tcorre = 0 Then tcorre = 1
             ' Splits seconds into hours, minutes and seconds: 3725 seconds gives 1 h 2 m 5 s.
             tcorreh = Int(tcorre / 3600)
@@ -495,7 +495,7 @@ saiu:
             frm_texto.rtf.ScrollToCaret() : frm_texto.rtf.Show() : frm_texto.rtf.Refresh()
             ' The double quotes ask the engines for the exact phrase.
             frase.Text = Chr(34) + frase.Text + Chr(34)
-            tempox = Timer
+            tempox = DateAndTime.Timer
             converte((frase.Text)) : converte2((frase.Text)) : convertept((frase.Text))
 
             ' Marks every engine finished. Each selected engine below clears its own flag before
@@ -510,25 +510,25 @@ saiu:
             If frm_buscadores.cklycos.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf1.Text = "Pesquisa" : frm_buscadores.inf1.Refresh()
                 acaba(1) = False
-                wb.w_lycos.Navigate(New Uri("http://search.lycos.com/web/?q=" & Replace(frase.Text, " ", "+", 1, -1, vbBinary) + "&keyvol=00fa6a7557150f210257"),,, sHeaders)
+                wb.w_lycos.Navigate(New Uri("http://search.lycos.com/web/?q=" & Replace(frase.Text, " ", "+", 1, -1, vbBinaryCompare) + "&keyvol=00fa6a7557150f210257"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckyahoo.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf2.Text = "Pesquisa" : frm_buscadores.inf2.Refresh()
                 acaba(2) = False
-                wb.w_yahoo.Navigate(New Uri("https://br.search.yahoo.com/search?p=" + oracao2 & "&toggle=1&cop=mss&ei=UTF-8&fr=yfp-t-707"),,, sHeaders)
+                wb.w_yahoo.Navigate(New Uri("https://br.search.yahoo.com/search?p=" + oracao2 & "&toggle=1&cop=mss&ei=UTF-8&fr=yfp-t-707"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckduck.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf3.Text = "Pesquisa"
                 acaba(3) = False
-                wb.w_duck.Navigate(New Uri("https://duckduckgo.com/?q=" & (oracao)),,, sHeaders)
+                wb.w_duck.Navigate(New Uri("https://duckduckgo.com/?q=" & (oracao)), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckalhea.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf4.Text = "Pesquisa"
                 acaba(4) = False
-                wb.w_alhea.Navigate(New Uri("http://www.alhea.com/search/web?qsi=11&q=" + oracao & "&p=2&fcoid=4&fpid=2"),,, sHeaders)
+                wb.w_alhea.Navigate(New Uri("http://www.alhea.com/search/web?qsi=11&q=" + oracao & "&p=2&fcoid=4&fpid=2"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckbing.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
@@ -536,16 +536,16 @@ saiu:
                 acaba(5) = False
                 ' Cuts oracao2 after its fourth "+" and appends a double quote, keeping only the
                 ' first four words. "a+b+c+d+e" becomes a+b+c+d+ followed by the quote.
-                espa4 = InStr(1, oracao2, "+", vbBinary) : espa4 = InStr(espa4 + 1, oracao2, "+", vbBinary)
-                espa4 = InStr(espa4 + 1, oracao2, "+", vbBinary) : espa4 = InStr(espa4 + 1, oracao2, "+", vbBinary)
+                espa4 = InStr(1, oracao2, "+", vbBinaryCompare) : espa4 = InStr(espa4 + 1, oracao2, "+", vbBinaryCompare)
+                espa4 = InStr(espa4 + 1, oracao2, "+", vbBinaryCompare) : espa4 = InStr(espa4 + 1, oracao2, "+", vbBinaryCompare)
                 oracaob = Mid(oracao2, 1, espa4) & Chr(34)
-                wb.w_bing.Navigate(New Uri("http://www.bing.com/search?q=" & oracaob & "&go=&form=QBLH&filt=all"),,, sHeaders)
+                wb.w_bing.Navigate(New Uri("http://www.bing.com/search?q=" & oracaob & "&go=&form=QBLH&filt=all"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckentire.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf6.Text = "Pesquisa"
                 acaba(6) = False
-                wb.w_entire.Navigate(New Uri("http://www.entireweb.com/#q=" + oracao & "&of=0&md=web&ts=1400439739039"),,, sHeaders)
+                wb.w_entire.Navigate(New Uri("http://www.entireweb.com/#q=" + oracao & "&of=0&md=web&ts=1400439739039"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckgoogle.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
@@ -577,7 +577,7 @@ saiu:
                 acaba(7) = False
                 oracao2sa = Microsoft.VisualBasic.Left(oracao2, Len(oracao2) - 4)
                 oracao2sa = Microsoft.VisualBasic.Right(oracao2sa, Len(oracao2sa) - 3)
-                wb.w_google.Navigate(New Uri("http://www.google." + ogo & "/search?hl=pt-BR&source=hp&q=" + oracao2 & "&meta=&aq=f&aqi=g10&aql=&oq=&gs_rfai="),,, sHeaders)
+                wb.w_google.Navigate(New Uri("http://www.google." + ogo & "/search?hl=pt-BR&source=hp&q=" + oracao2 & "&meta=&aq=f&aqi=g10&aql=&oq=&gs_rfai="), Nothing, Nothing, sHeaders)
 
             End If
 
@@ -585,70 +585,70 @@ saiu:
                 frm_buscadores.inf8.Text = "Pesquisa"
                 acaba(8) = False
                 ' Same four-word cut as the Bing query.
-                espa4 = InStr(1, oracao2, "+", vbBinary) : espa4 = InStr(espa4 + 1, oracao2, "+", vbBinary)
-                espa4 = InStr(espa4 + 1, oracao2, "+", vbBinary) : espa4 = InStr(espa4 + 1, oracao2, "+", vbBinary)
+                espa4 = InStr(1, oracao2, "+", vbBinaryCompare) : espa4 = InStr(espa4 + 1, oracao2, "+", vbBinaryCompare)
+                espa4 = InStr(espa4 + 1, oracao2, "+", vbBinaryCompare) : espa4 = InStr(espa4 + 1, oracao2, "+", vbBinaryCompare)
                 oracaob = Mid(oracao2, 1, espa4) & Chr(34)
-                wb.w_googlea.Navigate(New Uri("http://scholar.google.com.br/scholar?q=" & oracaob & "&hl=pt-BR&btnG=Pesquisar&lr="),,, sHeaders)
+                wb.w_googlea.Navigate(New Uri("http://scholar.google.com.br/scholar?q=" & oracaob & "&hl=pt-BR&btnG=Pesquisar&lr="), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckweb.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf9.Text = "Pesquisa"
                 acaba(9) = False
-                wb.w_web.Navigate(New Uri("http://www.webcrawler.com/search/web?fcoid=417&fcop=topnav&fpid=27&aid=2a99f99e-8ec0-471e-b6d6-bb6428fcbb8c&ridx=1&q=" & (oracao) & "&ql=&ss=t"),,, sHeaders)
+                wb.w_web.Navigate(New Uri("http://www.webcrawler.com/search/web?fcoid=417&fcop=topnav&fpid=27&aid=2a99f99e-8ec0-471e-b6d6-bb6428fcbb8c&ridx=1&q=" & (oracao) & "&ql=&ss=t"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckmyweb.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf10.Text = "Pesquisa"
                 acaba(10) = False
-                wb.w_myweb.Navigate(New Uri("http://search.mywebsearch.com/mywebsearch/GGmain.jhtml?searchfor=" & (oracao)),,, sHeaders)
+                wb.w_myweb.Navigate(New Uri("http://search.mywebsearch.com/mywebsearch/GGmain.jhtml?searchfor=" & (oracao)), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckaol.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf11.Text = "Pesquisa"
                 acaba(11) = False
-                wb.w_aol.Navigate(New Uri("http://search.aol.com/aol/search?enabled_terms=&s_it=comsearch&q=" & (oracao)),,, sHeaders)
+                wb.w_aol.Navigate(New Uri("http://search.aol.com/aol/search?enabled_terms=&s_it=comsearch&q=" & (oracao)), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckblekko.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf12.Text = "Pesquisa"
                 acaba(12) = False
-                wb.w_blekko.Navigate(New Uri("http://blekko.com/#?q=" + oracao2),,, sHeaders)
+                wb.w_blekko.Navigate(New Uri("http://blekko.com/#?q=" + oracao2), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckwow.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf13.Text = "Pesquisa"
                 acaba(13) = False
-                wb.w_wow.Navigate(New Uri("http://www.wow.com/search?s_it=searchbox.webhome&v_t=na&q=" + oracao2),,, sHeaders)
+                wb.w_wow.Navigate(New Uri("http://www.wow.com/search?s_it=searchbox.webhome&v_t=na&q=" + oracao2), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckcontenko.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf14.Text = "Pesquisa"
                 acaba(14) = False
-                wb.w_contenko.Navigate(New Uri("http://www.contenko.com/#/?q=" & Replace(frase.Text, " ", "%20", 1, -1, vbBinary) + "&page=1"),,, sHeaders)
+                wb.w_contenko.Navigate(New Uri("http://www.contenko.com/#/?q=" & Replace(frase.Text, " ", "%20", 1, -1, vbBinaryCompare) + "&page=1"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckstart.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf15.Text = "Pesquisa"
                 acaba(15) = False
-                wb.w_start.Navigate(New Uri("https://startpage.com/do/search?lui=portugues&language=portugues&cat=web&query=" & (oracao)),,, sHeaders)
+                wb.w_start.Navigate(New Uri("https://startpage.com/do/search?lui=portugues&language=portugues&cat=web&query=" & (oracao)), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckask.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf16.Text = "Pesquisa"
                 acaba(16) = False
-                wb.w_ask.Navigate(New Uri("http://www.ask.com/web?q=" & (oracao) & "&qsrc=0&o=0&l=dir&qo=homepageSearchBox"),,, sHeaders)
+                wb.w_ask.Navigate(New Uri("http://www.ask.com/web?q=" & (oracao) & "&qsrc=0&o=0&l=dir&qo=homepageSearchBox"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckixquick.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf17.Text = "Pesquisa"
                 acaba(17) = False
-                wb.w_ixquick.Navigate(New Uri("https://ixquick.com/do/metasearch.pl?cat=web&cmd=process_search&language=portugues&engine0=v1all&query=" & (oracao) & "&abp=-1&src=&x=19&y=15"),,, sHeaders)
+                wb.w_ixquick.Navigate(New Uri("https://ixquick.com/do/metasearch.pl?cat=web&cmd=process_search&language=portugues&engine0=v1all&query=" & (oracao) & "&abp=-1&src=&x=19&y=15"), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.ckyahoomx.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
                 frm_buscadores.inf18.Text = "Pesquisa"
                 acaba(18) = False
-                wb.w_yahoomx.Navigate(New Uri("https://mx.search.yahoo.com/search?fr=yfp-t-203-s&toggle=1&cop=mss&ei=UTF-8&p=" & (oracao)),,, sHeaders)
+                wb.w_yahoomx.Navigate(New Uri("https://mx.search.yahoo.com/search?fr=yfp-t-203-s&toggle=1&cop=mss&ei=UTF-8&p=" & (oracao)), Nothing, Nothing, sHeaders)
             End If
 
             If frm_buscadores.cklocal.CheckState <> System.Windows.Forms.CheckState.Unchecked Then
@@ -657,7 +657,7 @@ saiu:
                 busca_local(frase.Text)
             End If
 
-            kk2 = Val(Timer)
+            kk2 = Val(DateAndTime.Timer)
 
             esperar(5)
 
@@ -685,7 +685,7 @@ saiu:
                 ' Timer counts seconds since midnight and restarts at zero, so Timer below kk2
                 ' means midnight has passed, and the wait ends instead of running on.
                 ' temporesposta is the limit in seconds.
-                If Val(Timer) > kk2 + Val(frm_configuracoes.temporesposta.Text) Or Val(Timer) < kk2 Then Exit Do
+                If Val(DateAndTime.Timer) > kk2 + Val(frm_configuracoes.temporesposta.Text) Or Val(DateAndTime.Timer) < kk2 Then Exit Do
 
                 conta2 = conta2 + 1 : If conta2 > 120 Then Exit Do
 
