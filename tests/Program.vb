@@ -1,13 +1,62 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' What the tests share: a click as the user gives it, and a wait that lets the forms work.
+''' What the tests share: a click as the user gives it, a user who answers the program's modal
+''' dialogs (message, input and file boxes), and a wait that lets the forms work meanwhile.
 ''' </summary>
 Module Program
+
+    ''' <summary>The texts of the message boxes that the program showed, in order.</summary>
+    Public ReadOnly Mensagens As New List(Of String)
+
+    ''' <summary>
+    ''' Answers for the next dialogs, in order: a message box presses the button with this text
+    ''' (its first button when none is queued), an input box gets this text, a file box this path.
+    ''' </summary>
+    Public ReadOnly Respostas As New Queue(Of String)
+
+    <ThreadStatic> Private vigia As Timer
 
     ''' <summary>Raises the control's Click the way a mouse click does, labels included.</summary>
     Sub Clique(ByVal controle As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(controle, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Starts answering dialogs on this thread (its timer ticks inside their loops).</summary>
+    Sub Vigiar()
+        If vigia IsNot Nothing Then Return
+        vigia = New Timer With {.Interval = 150}
+        AddHandler vigia.Tick, AddressOf Responder
+        vigia.Start()
+    End Sub
+
+    Private Sub Responder(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            Dim botoes = f.Controls.OfType(Of Button)().ToList()
+            Dim resposta = If(Respostas.Count > 0, Respostas.Dequeue(), Nothing)
+            Select Case f.GetType().Name
+                Case "MessageBoxForm"
+                    Mensagens.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
+                    Call If(botoes.FirstOrDefault(Function(b) b.Text = resposta), botoes.First()).PerformClick()
+                Case "DialogForm"
+                    f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = resposta
+                    botoes.First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                Case Else
+                    f.Controls.OfType(Of TextBox)().First().Text = resposta
+                    f.AcceptButton.PerformClick()
+            End Select
+        Next
+    End Sub
+
+    ''' <summary>Lets the program work until the condition holds; fails after the given seconds.</summary>
+    Sub Esperar(ByVal condicao As Func(Of Boolean), ByVal oque As String, Optional ByVal segundos As Integer = 20)
+        Dim limite = Date.Now.AddSeconds(segundos)
+        Do Until condicao()
+            If Date.Now > limite Then Assert.True(False, "did not happen in " & segundos & " s: " & oque)
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
     End Sub
 
 End Module
