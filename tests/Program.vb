@@ -11,7 +11,8 @@ Module Program
 
     ''' <summary>
     ''' Answers for the next dialogs, in order: a message box presses the button with this text
-    ''' (its first button when none is queued), an input box gets this text, a file box this path.
+    ''' (its first button when none is queued), an input box gets this text, a file box this path
+    ''' (it is cancelled when none is queued).
     ''' </summary>
     Public ReadOnly Respostas As New Queue(Of String)
 
@@ -40,6 +41,7 @@ Module Program
                     Mensagens.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
                     Call If(botoes.FirstOrDefault(Function(b) b.Text = resposta), botoes.First()).PerformClick()
                 Case "DialogForm"
+                    If resposta Is Nothing Then botoes.First(Function(b) b.Text = "Cancel").PerformClick() : Continue For
                     f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = resposta
                     botoes.First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
                 Case Else
@@ -57,6 +59,22 @@ Module Program
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop
+    End Sub
+
+    ''' <summary>The folder of the test documents.</summary>
+    Public ReadOnly Dados As String = Path.Combine(Path.GetDirectoryName(GetType(Program).Assembly.Location), "dados")
+
+    ''' <summary>
+    ''' Starts the program on this thread as its Main does (frm_menu is the main form), unless it
+    ''' runs already, and waits until its start-up has read the server's pages.
+    ''' </summary>
+    Sub Iniciar()
+        Vigiar()
+        If Forms.frm_menu.Visible Then Return
+        Forms.frm_menu.Show()
+        Esperar(Function() Forms.frm_menu.w_banco.ReadyState = WebBrowserReadyState.Complete AndAlso
+                    Forms.frm_menu.w_atual.ReadyState = WebBrowserReadyState.Complete AndAlso
+                    Forms.frm_menu.webaux2.ReadyState = WebBrowserReadyState.Complete, "start-up pages read")
     End Sub
 
 End Module
