@@ -155,6 +155,8 @@ Public Class frm_indexador
         ' The header "[[NN]]{{NNNNNN}}" holds the last data file number and the indexed count.
         ' Load reads it back by these exact widths.
         t_ind.Text = "[[" + x2 + "]]" + "{{" + Microsoft.VisualBasic.Right("000000" & Format(ind_indexados), 6) + "}}" & vbCrLf + t_ind.Text
+        ' As Load does: processing reads ind_arquivos as this number, not the count of files listed.
+        ind_arquivos = Val(x2)
         t_ind.SaveFile("C:\docs\indices\indice.dat", RichTextBoxStreamType.PlainText)
         info.Text = "Arquivos indexados"
 
