@@ -119,12 +119,12 @@ Public Class IndexadorTests
             Dim copia = "C:\trabalhos/copia.txt", origem = textos("C:\docs/tese.txt").Split(vbCr)
             Directory.CreateDirectory("C:\trabalhos")
             File.WriteAllText(copia, "Texto do aluno sobre o tema. " & origem(2) & vbCrLf & origem(5) & vbCrLf)
-            For Each c In caixas : c.Checked = c Is b.cklocal : Next
-            ' "50% ..." would keep half of one suspect: none.
-            rigor.SelectedIndex = 0
             Forms.frm_arquivos.gg.Rows.Clear()
             Respostas.Enqueue(Path.GetFullPath(copia))
             Forms.frm_menu.FileMenu.PerformClick()
+            For Each c In caixas : c.Checked = c Is b.cklocal : Next
+            ' "50% ..." would keep half of one suspect: none.
+            rigor.SelectedIndex = 0
             Clique(Forms.frm_processa.cmd_processa)
 
             Dim es = Forms.frm_estatisticas.es
