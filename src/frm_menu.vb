@@ -15,8 +15,8 @@ Public Class frm_menu
     Sub le_usuario()
         Dim saida As Object
         saida = ""
-        sHeaders = 1
         If Len(oo_login.Text) < 3 Then
+            sHeaders = 1
             oo_login.Text = ""
             If Dir(My.Application.Info.DirectoryPath & "\user.txt") <> "" Then
                 FileOpen(1, My.Application.Info.DirectoryPath & "\user.txt", OpenMode.Input)

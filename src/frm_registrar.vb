@@ -100,8 +100,8 @@ Public Class frm_registrar
     End Sub
     Sub registro()
         Dim pp As String, senha1 As Object = ""
-        sHeaders = 1
         If Len(frm_menu.oo_login.Text) < 3 Then
+            sHeaders = 1
             frm_menu.oo_login.Text = ""
             If Dir(My.Application.Info.DirectoryPath & "\" & "user.txt") <> "" Then
                 FileOpen(1, My.Application.Info.DirectoryPath & "\" & "user.txt", OpenMode.Input)
