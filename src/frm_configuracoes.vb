@@ -17,8 +17,8 @@ Public Class frm_configuracoes
     End Sub
 
     Private Sub frm_configuracoes_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        ' CARREGA adds items without clearing the lists first, so this count check is what stops
-        ' each activation from adding them again. cmb_parada only gets its four items when linguas
+        ' CARREGA clears the lists before filling them; this count check keeps each activation
+        ' from filling them anew. cmb_parada only gets its four items when linguas
         ' exactly matches one of the six language names. With any other value it stays empty and
         ' CARREGA runs again on every activation.
         If cmb_parada.Items.Count < 3 Then
@@ -46,6 +46,7 @@ Public Class frm_configuracoes
     ''' same order.
     ''' </summary>
     Public Sub CARREGA()
+    quantasbuscar.Items.Clear() : quantaspular.Items.Clear() : considerarresumo.Items.Clear() : temporesposta.Items.Clear() : cmb_rigor.Items.Clear() : cmb_parada.Items.Clear()
     quantasbuscar.Items.Add("3")
     quantasbuscar.Items.Add("4")
     quantasbuscar.Items.Add("5")

@@ -1022,6 +1022,7 @@ Public Class frm_menu
     Private Sub lingua_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lingua.SelectedIndexChanged
 
         linguas = lingua.Text
+        frm_configuracoes.cmb_rigor.Items.Clear() : frm_configuracoes.cmb_parada.Items.Clear()
 
         If lingua.Text = "English" Then
             FileMenu.Text = "Add File"
