@@ -45,7 +45,7 @@ Public Class ConfiguracoesTests
     <Fact>
     Public Sub As_seis_linguas_traduzem_menu_janelas_colunas_botoes_e_listas()
         Iniciar()
-        Dim linguas = {
+        Dim casos = {
             ("English", "Help", "Configuration", "Size", "Generate Doc", "To find 10 sites"),
             ("Español", "Ayuda", "Configuración", "Tamaño", "Generar Doc", "Para encontrar 10 sitios"),
             ("Deutsch", "Hilfe", "Konfiguration", "Größe", "Gene Doc", "An 10 Standorten zu finden"),
@@ -53,7 +53,7 @@ Public Class ConfiguracoesTests
             ("Français", "Aide", "Configuration", "Taille", "Générer Doc", "Pour trouver 10 sites"),
             ("Português", "Ajuda", "Configuração", "Tamanho", "Gerar Doc", "Ao encontrar 10 fontes")}
         Try
-            For Each l In linguas
+            For Each l In casos
                 Forms.frm_menu.lingua.SelectedItem = l.Item1
                 Dim c = Forms.frm_configuracoes
                 Assert.Equal(l.Item2, Forms.frm_menu.HelpMenu.Text)

@@ -35,8 +35,9 @@ Public Class InicioTests
             Assert.True(c.cmd_salva_config.Visible)
             Assert.Equal("Salvar meu perfil", c.cmd_salva_config.Text)
             Dim marcar = "101010101011001100"
+            Dim cx = Caixas()
             For i = 0 To 17
-                Caixas()(i).Checked = marcar(i) = "1"c
+                cx(i).Checked = marcar(i) = "1"c
             Next
             c.ck_automatico.Checked = True
             c.ck_desligar.Checked = True
