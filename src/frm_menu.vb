@@ -624,10 +624,10 @@ Public Class frm_menu
             frm_buscadores.ckweb.Enabled = False
         End If
         If buscar.Substring(9, 1) = "2" Then
-            frm_buscadores.ckaol.Enabled = False
+            frm_buscadores.ckmyweb.Enabled = False
         End If
         If buscar.Substring(10, 1) = "2" Then
-            frm_buscadores.ckmyweb.Enabled = False
+            frm_buscadores.ckaol.Enabled = False
         End If
         If buscar.Substring(11, 1) = "2" Then
             frm_buscadores.ckblekko.Enabled = False
