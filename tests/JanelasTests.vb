@@ -53,7 +53,8 @@ Public Class JanelasTests
     <Fact>
     Public Sub Sair_encerra_o_programa()
         ' Sair runs End, so the built program runs as a child on a screen of its own; its menu is laid
-        ' out as the one in this process, which gives where Sair lies.
+        ' out as the one in this process (both main windows keep their design size on a screen with no
+        ' window manager), which gives where Sair lies.
         Iniciar()
         Dim sair = Forms.frm_menu.SairToolStripMenuItem.Bounds
         Dim xvfb = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24 -nolisten tcp") With {
