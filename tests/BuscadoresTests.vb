@@ -1,10 +1,7 @@
 Public Class BuscadoresTests
 
     Private Shared Function Marcados() As String
-        Dim f = Forms.frm_buscadores
-        Dim caixas = {f.cklycos, f.ckyahoo, f.ckduck, f.ckalhea, f.ckbing, f.ckentire, f.ckgoogle, f.ckgooglea, f.ckweb,
-                      f.ckmyweb, f.ckaol, f.ckblekko, f.ckwow, f.ckcontenko, f.ckstart, f.ckask, f.ckixquick, f.ckyahoomx}
-        Return String.Concat(caixas.Select(Function(c) If(c.Checked, "1", "0")))
+        Return String.Concat(Caixas().Select(Function(c) If(c.Checked, "1", "0")))
     End Function
 
     <Fact>

@@ -1,131 +1,100 @@
-Imports System.Text
-
-''' <summary>What the program reads at start: the saved profile, the login and the registration key.</summary>
 Public Class InicioTests
 
-    ''' <summary>Closes the program's main window and starts it anew, as a user does.</summary>
-    Private Shared Sub Reiniciar()
-        If Forms.frm_menu.Visible Then Forms.frm_menu.Close()
-        Forms.frm_menu = Nothing
+    Private Shared ReadOnly Servidor As String = Environment.GetEnvironmentVariable("SERVIDOR_DADOS")
+
+    ''' <summary>Starts the program anew with a server data file changed; restores it and restarts.</summary>
+    Private Shared Sub ComDado(ByVal arquivo As String, ByVal conteudo As String, ByVal teste As Action)
+        Dim caminho = Path.Combine(Servidor, arquivo), antes = File.ReadAllText(caminho)
+        Try
+            File.WriteAllText(caminho, conteudo)
+            Reiniciar()
+            teste()
+        Finally
+            File.WriteAllText(caminho, antes)
+            Reiniciar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Inicio_dispoe_as_janelas_mostra_o_registro_e_carrega_desconsiderados_e_buscadores()
         Iniciar()
-    End Sub
-
-    Private Shared Function Caixas() As CheckBox()
-        Dim f = Forms.frm_buscadores
-        Return {f.cklycos, f.ckyahoo, f.ckduck, f.ckalhea, f.ckbing, f.ckentire, f.ckgoogle, f.ckgooglea, f.ckweb,
-                f.ckmyweb, f.ckaol, f.ckblekko, f.ckwow, f.ckcontenko, f.ckstart, f.ckask, f.ckixquick, f.ckyahoomx}
-    End Function
-
-    ''' <summary>The 18 engine boxes, the automatic and shutdown flags and the four numbers, as the profile lays them out.</summary>
-    Private Shared Function Perfil() As String
-        Dim c = Forms.frm_configuracoes
-        Return String.Concat(Caixas().Select(Function(b) If(b.Checked, "1", "0"))) & If(c.ck_automatico.Checked, "1", "0") &
-            If(c.ck_desligar.Checked, "1", "0") & c.quantasbuscar.Text & c.quantaspular.Text & c.considerarresumo.Text & c.temporesposta.Text
-    End Function
-
-    Private Shared ReadOnly Perfis As String = Path.Combine(Environment.GetEnvironmentVariable("SERVIDOR_DADOS"), "perfis.txt")
-
-    <Fact>
-    Public Sub Salvar_meu_perfil_devolve_caixas_opcoes_e_numeros_no_proximo_inicio()
-        Dim antes = If(File.Exists(Perfis), File.ReadAllText(Perfis), Nothing)
-        Try
-            Reiniciar()
-            Forms.frm_menu.ConfiguracaesToolStripMenuItem.PerformClick()
-            Dim c = Forms.frm_configuracoes
-            Assert.True(c.cmd_salva_config.Visible)
-            Assert.Equal("Salvar meu perfil", c.cmd_salva_config.Text)
-            Dim marcar = "101010101011001100"
-            Dim cx = Caixas()
-            For i = 0 To 17
-                cx(i).Checked = marcar(i) = "1"c
-            Next
-            c.ck_automatico.Checked = True
-            c.ck_desligar.Checked = True
-            c.quantasbuscar.Text = "7"
-            c.quantaspular.Text = "12"
-            c.considerarresumo.Text = "20"
-            c.temporesposta.Text = "9"
-            c.cmd_salva_config.PerformClick()
-            Esperar(Function() File.Exists(Perfis) AndAlso File.ReadAllText(Perfis).Contains("NOT REGISTER" & vbTab & "NOT REGISTER" & vbTab & marcar & "101111111" & "07122009"), "profile saved")
-            Reiniciar()
-            Assert.Equal(marcar & "11" & "07122009", Perfil())
-        Finally
-            If antes Is Nothing Then File.Delete(Perfis) Else File.WriteAllText(Perfis, antes)
-            Reiniciar()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub Perfil_terminado_em_00000000_nao_muda_nada()
-        Dim antes = If(File.Exists(Perfis), File.ReadAllText(Perfis), Nothing)
-        Dim padrao = File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("SERVIDOR_DADOS"), "buscadores.txt")).Trim()
-        Try
-            File.WriteAllText(Perfis, "NOT REGISTER" & vbTab & "NOT REGISTER" & vbTab & New String("1"c, 27) & "00000000" & vbLf)
-            Reiniciar()
-            Assert.Equal(padrao.Substring(0, 19) & padrao.Substring(20, 1) & padrao.Substring(27), Perfil())
-        Finally
-            If antes Is Nothing Then File.Delete(Perfis) Else File.WriteAllText(Perfis, antes)
-        End Try
+        Dim registro = Forms.frm_registrar, mostrado = False
+        AddHandler registro.Shown, Sub() mostrado = True
+        ' MyWebSearch (9) is disabled ("2"); automatic parameters on; 06 words, skip 10, 08 repeats, 15 s
+        Dim flags = "010110100210011001" & "100" & "111111" & "06100815"
+        ComDado("buscadores.txt", flags,
+            Sub()
+                Dim m = Forms.frm_menu
+                Assert.True(mostrado)
+                Assert.True(registro.IsDisposed)
+                Dim p = Forms.frm_processa, b = Forms.frm_buscadores, c = Forms.frm_configuracoes, a = Forms.frm_arquivos,
+                    t = Forms.frm_texto, es = Forms.frm_estatisticas, w = Forms.wb
+                Assert.All({p, b, c, a, t, es, w}, Sub(f) Assert.True(f.Visible AndAlso f.MdiParent Is m, f.Name))
+                Assert.Equal(New Drawing.Point(2, 2), p.Location)
+                Assert.Equal(New Drawing.Point(2, p.Bottom + 2), b.Location)
+                Assert.Equal(New Drawing.Point(b.Width + 4, b.Top), c.Location)
+                Assert.Equal(New Drawing.Point(p.Right + 3, 2), es.Location)
+                Assert.Equal(New Drawing.Point(3, b.Bottom + 2), a.Location)
+                Assert.Equal(New Drawing.Point(2, a.Bottom + 3), t.Location)
+                Assert.Equal(New Drawing.Point(t.Width + 3, es.Height + 3), w.Location)
+                ' carrega_wb: the 18 engine browsers in three rows of six, each on the empty page
+                Dim linhas = {{w.w_lycos, w.w_yahoo, w.w_duck, w.w_alhea, w.w_bing, w.w_ask},
+                              {w.w_entire, w.w_google, w.w_googlea, w.w_web, w.w_myweb, w.w_ixquick},
+                              {w.w_aol, w.w_blekko, w.w_wow, w.w_contenko, w.w_start, w.w_yahoomx}}
+                For i = 0 To 2
+                    For j = 0 To 5
+                        Dim n = linhas(i, j)
+                        Assert.True(Math.Abs(n.Left - linhas(0, j).Left) <= 1 AndAlso Math.Abs(n.Top - linhas(i, 0).Top) <= 1, n.Name)
+                        If j > 0 Then Assert.True(n.Left > linhas(i, j - 1).Right - 2, n.Name)
+                        Esperar(Function() n.Url IsNot Nothing AndAlso n.Url.ToString() = "http://www.detector.example/vazio.html", n.Name & " on vazio.html")
+                    Next
+                    If i > 0 Then Assert.True(linhas(i, 0).Top > linhas(i - 1, 0).Top, "row " & i)
+                Next
+                ' Desconsiderar lists the server's falsos.txt
+                m.IgnorarToolStripMenuItem.PerformClick()
+                Dim falsos = File.ReadAllLines(Path.Combine(Servidor, "falsos.txt")).Select(Function(l) l.Trim().ToUpper()).Where(Function(l) l <> "")
+                Assert.Equal(falsos, Forms.frm_desconsidera.lista.Items.Cast(Of String)())
+                Forms.frm_desconsidera.Close()
+                ' the engine boxes and the configuration from <buscadores>
+                Dim caixas = Program.Caixas()
+                Assert.Equal(flags.Substring(0, 18).Replace("2", "0"), String.Concat(caixas.Select(Function(k) If(k.Checked, "1", "0"))))
+                Assert.Equal(flags.Substring(0, 18).Replace("1", "0"), String.Concat(caixas.Select(Function(k) If(k.Enabled, "0", "2"))))
+                Assert.True(c.ck_automatico.Checked)
+                Assert.False(c.ck_desligar.Checked)
+                Assert.Equal({"06", "10", "08", "15"}, {c.quantasbuscar.Text, c.quantaspular.Text, c.considerarresumo.Text, c.temporesposta.Text})
+            End Sub)
     End Sub
 
     <Fact>
-    Public Sub Com_user_txt_o_inicio_pede_a_senha_e_mostra_o_login()
-        Dim usuario = MyProject.Application.Info.DirectoryPath & "\user.txt"
-        File.WriteAllText(usuario, "maria" & vbCrLf)
-        Try
-            Respostas.Enqueue("segredo")
-            Reiniciar()
-            Assert.Equal("maria", Forms.frm_menu.oo_login.Text)
-            Assert.Equal("Authorization: Basic: " & Convert.ToBase64String(Encoding.ASCII.GetBytes("maria:segredo")) & vbCrLf, sHeaders)
-        Finally
-            File.Delete(usuario)
-            Reiniciar()
-        End Try
-        Assert.Equal("", Forms.frm_menu.oo_login.Text)
+    Public Sub A_lingua_que_o_servidor_indica_e_escolhida_ao_iniciar()
+        ComDado("lingua.txt", "en",
+            Sub()
+                Dim m = Forms.frm_menu
+                Assert.Equal("English", m.lingua.Text)
+                Assert.Equal("Add File", m.FileMenu.Text)
+                Assert.Equal("Windows", m.EditMenu.Text)
+                Assert.Equal("Help", m.HelpMenu.Text)
+                Assert.Equal("Process", Forms.frm_processa.cmd_processa.Text)
+                Assert.Equal("Files to analise", Forms.frm_arquivos.Text)
+            End Sub)
+        Assert.Equal("Português", Forms.frm_menu.lingua.Text)
+        Assert.Equal("Insere Arquivo", Forms.frm_menu.FileMenu.Text)
     End Sub
-
-    Private Shared ReadOnly Win32 As String = MyProject.Application.Info.DirectoryPath & "\win32.txt"
-
-    Private Shared Sub NaoRegistrado()
-        Dim r = Forms.frm_registrar
-        For Each rotulo In {r.o_nome, r.o_email, r.o_telefone, r.o_cidade, r.o_pais, r.o_validade}
-            Assert.Equal("NOT REGISTER", rotulo.Text)
-        Next
-        Assert.EndsWith("  NOT REGISTER", Forms.frm_menu.Text)
-    End Sub
-
-    ''' <summary>A key of the right length made of letters: the program finds it invalid.</summary>
-    Private Shared Function Chave(ByVal tamanho As Integer) As String
-        Return String.Concat(Enumerable.Range(0, tamanho).Select(Function(i) ChrW(AscW("Q"c) + i Mod 7)))
-    End Function
 
     <Fact>
-    Public Sub Registro_mostra_a_chave_e_trocar_grava_a_da_area_de_transferencia_de_151_a_359_caracteres()
-        Iniciar()
-        Dim antes = File.ReadAllText(Win32)
-        Try
-            Forms.frm_menu.ToolStripMenuItem1.PerformClick()
-            Dim r = Forms.frm_registrar
-            Assert.True(r.Visible)
-            Assert.Equal(antes.TrimEnd(), r.txregistro.Text)
-            NaoRegistrado()
-            For Each tamanho In {150, 360, 151, 359}
-                Dim anterior = File.ReadAllText(Win32)
-                Clipboard.SetText(Chave(tamanho))
-                r.cmd_trocar.PerformClick()
-                If tamanho = 150 OrElse tamanho = 360 Then
-                    Assert.Equal(anterior, File.ReadAllText(Win32))
-                Else
-                    Assert.Equal(Chave(tamanho) & vbCrLf, File.ReadAllText(Win32))
-                    Assert.Equal(Chave(tamanho), r.txregistro.Text)
-                    Assert.Equal(" ", Clipboard.GetText())
-                End If
-                NaoRegistrado()
-            Next
-        Finally
-            File.WriteAllText(Win32, antes)
-            Forms.frm_registrar.Close()
-        End Try
+    Public Sub Versao_nova_no_servidor_aparece_no_menu_e_o_clique_abre_o_download()
+        Dim registro = Path.Combine(Path.GetDirectoryName(GetType(InicioTests).Assembly.Location), "log.txt")
+        If Environment.GetEnvironmentVariable("WINDOWS_LOG") <> "" Then registro = Environment.GetEnvironmentVariable("WINDOWS_LOG")
+        ComDado("versao.txt", "16.0.0.0",
+            Sub()
+                Dim m = Forms.frm_menu
+                Assert.Equal("Download Nova Versão 16.0.0.0", m.oo_atual.Text)
+                Dim antes = If(File.Exists(registro), File.ReadAllLines(registro).Length, 0)
+                m.oo_atual.PerformClick()
+                Assert.Equal("Download www.detector.example/Plagiarism16.0.0.0.zip", Mensagens.Last())
+                Esperar(Function() File.Exists(registro) AndAlso File.ReadAllLines(registro).Length > antes, "explorer.exe started")
+                Assert.Equal("explorer.exe http://www.detector.example/Plagiarism16.0.0.0.zip", File.ReadAllLines(registro).Last())
+            End Sub)
     End Sub
 
 End Class

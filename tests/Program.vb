@@ -77,4 +77,18 @@ Module Program
                     Forms.frm_menu.webaux2.ReadyState = WebBrowserReadyState.Complete, "start-up pages read")
     End Sub
 
+    ''' <summary>Ends the program (its MDI children go with the main window) and starts it again.</summary>
+    Sub Reiniciar()
+        If Forms.frm_menu.Visible Then Forms.frm_menu.Close()
+        Forms.frm_menu = Nothing
+        Iniciar()
+    End Sub
+
+    ''' <summary>The 18 engine check boxes of Buscadores, in the order of the flags and the profile.</summary>
+    Function Caixas() As CheckBox()
+        Dim f = Forms.frm_buscadores
+        Return {f.cklycos, f.ckyahoo, f.ckduck, f.ckalhea, f.ckbing, f.ckentire, f.ckgoogle, f.ckgooglea, f.ckweb,
+                f.ckmyweb, f.ckaol, f.ckblekko, f.ckwow, f.ckcontenko, f.ckstart, f.ckask, f.ckixquick, f.ckyahoomx}
+    End Function
+
 End Module
