@@ -132,7 +132,7 @@ Partial Public Class frm_processa
 
             word = False
             ' Two links count as the same source when their first 22 characters match.
-            For j = 1 To 79 Step 1
+            For j = 0 To 79 Step 1
                 If Strings.Left(e_lin(indice), 22) = Strings.Left(foram(j), 22) Then word = True
             Next
 
@@ -263,8 +263,8 @@ Partial Public Class frm_processa
         If frm_buscadores.ckcontenko.CheckState <> CheckState.Unchecked Then soma = soma & frm_buscadores.info14.Text & " InfoSpace" + Chr(13) + Chr(10)
         If frm_buscadores.ckstart.CheckState <> CheckState.Unchecked Then soma = soma & frm_buscadores.info15.Text & " StartPage" + Chr(13) + Chr(10)
         If frm_buscadores.ckask.CheckState <> CheckState.Unchecked Then soma = soma & frm_buscadores.info16.Text & " Ask" + Chr(13) + Chr(10)
-        If frm_buscadores.ckixquick.CheckState <> CheckState.Unchecked Then soma = soma & frm_buscadores.inf17.Text & " Ixquick" + Chr(13) + Chr(10)
-        If frm_buscadores.ckyahoomx.CheckState <> CheckState.Unchecked Then soma = soma & frm_buscadores.inf18.Text & " YahooMéxico" + Chr(13) + Chr(10)
+        If frm_buscadores.ckixquick.CheckState <> CheckState.Unchecked Then soma = soma & frm_buscadores.info17.Text & " Ixquick" + Chr(13) + Chr(10)
+        If frm_buscadores.ckyahoomx.CheckState <> CheckState.Unchecked Then soma = soma & frm_buscadores.info18.Text & " YahooMéxico" + Chr(13) + Chr(10)
 
 
         soma = soma & Chr(13) + Chr(10)
