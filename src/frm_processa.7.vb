@@ -6,6 +6,10 @@ Partial Public Class frm_processa
         parar = True
     End Sub
 
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        atualizaWORD()
+    End Sub
+
     Private Sub frm_processa_HelpButtonClicked(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
 
         frm_ajuda.Show()
