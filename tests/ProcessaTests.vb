@@ -1,10 +1,6 @@
 ''' <summary>
 ''' The main job, Processar, on documents in a folder literally named C:\docs in the working
 ''' directory (a path needs the backslash at which cmd_processa_Click splits folder and name).
-''' Under Mono a modal dialog disables the forms, and Control.OnEnabledChanged then calls Refresh,
-''' which reloads frm_menu's pages: the engines and settings come back as the server's profile
-''' (buscadores.txt) has them. So the tests wait for those reloads after a dialog, make their
-''' settings after it, and check the profile's engines.
 ''' </summary>
 Public Class ProcessaTests
 
@@ -43,17 +39,10 @@ Public Class ProcessaTests
         Return arquivo
     End Function
 
-    ''' <summary>Inserts the file as the user does, through Insere Arquivo and its file dialog, and
-    ''' waits until the dialog's reloads of frm_menu's pages are over.</summary>
+    ''' <summary>Inserts the file as the user does, through Insere Arquivo and its file dialog.</summary>
     Private Shared Sub Enfileirar(ByVal arquivo As String)
         Respostas.Enqueue(arquivo)
         Forms.frm_menu.FileMenu.PerformClick()
-        Sossegar()
-    End Sub
-
-    Private Shared Sub Sossegar()
-        Dim m = Forms.frm_menu
-        Esperar(Function() {m.w_banco, m.w_atual, m.webaux1, m.webaux2}.All(Function(w) w.ReadyState = WebBrowserReadyState.Complete), "frm_menu's pages reloaded")
     End Sub
 
     Private Shared Sub Tecla(ByVal controle As Control, ByVal tecla As Keys)
@@ -122,15 +111,12 @@ Public Class ProcessaTests
         Dim marcadas = Todas().Select(Function(k) k.Checked).ToArray()
         Dim textos = {c.quantasbuscar.Text, c.quantaspular.Text, c.considerarresumo.Text, c.cmb_rigor.Text, c.cmb_parada.Text}
         Dim desligar = c.ck_desligar.Checked
-        Dim perfil = File.ReadAllText(Path.Combine(Servidor, "buscadores.txt"))
         For Each k In Todas() : k.Checked = Caixas().Contains(k) : Next
         Forms.frm_arquivos.gg.Rows.Clear()
         Mensagens.Clear()
         Try
             teste()
         Finally
-            Sossegar()
-            File.WriteAllText(Path.Combine(Servidor, "buscadores.txt"), perfil)
             For i = 0 To marcadas.Length - 1 : Todas()(i).Checked = marcadas(i) : Next
             c.quantasbuscar.Text = textos(0) : c.quantaspular.Text = textos(1) : c.considerarresumo.Text = textos(2)
             c.cmb_rigor.Text = textos(3) : c.cmb_parada.Text = textos(4) : c.ck_desligar.Checked = desligar
@@ -146,10 +132,6 @@ Public Class ProcessaTests
                 Dim registro = Path.GetTempFileName()
                 Environment.SetEnvironmentVariable("WINDOWS_LOG", registro)
                 Try
-                    ' The profile checks "Desligar o PC quando terminar" too: the message at the end
-                    ' reloads it before the shutdown is looked at.
-                    Dim perfil = Path.Combine(Servidor, "buscadores.txt"), flags = File.ReadAllText(perfil)
-                    File.WriteAllText(perfil, flags.Substring(0, 20) & "1" & flags.Substring(21))
                     Enfileirar(Documento("cerrado.txt", File.ReadAllText(Path.Combine(Dados, "cerrado.txt"))))
                     Enfileirar(Documento("trabalho.txt", Pagina("agua.txt") & vbLf & vbLf & "Minha opinião: a escola deveria ensinar isso desde cedo." &
                                          vbLf & vbLf & Pagina("plagio.txt")))
@@ -300,13 +282,12 @@ Public Class ProcessaTests
                 Dim curto = Documento("curto.txt", "abc"), outro = Documento("outro.txt", "O texto deste arquivo passa de dez letras.")
                 Enfileirar(curto)
                 Enfileirar(outro)
-                ' Each message box reloads the profile's engines: the engines are checked anew each time.
+                ' The engines are checked anew for each try.
                 Dim avisos As New List(Of String)
                 Dim avisa = Sub(marcadas As CheckBox())
                                 For Each k In Todas() : k.Checked = marcadas.Contains(k) : Next
                                 Mensagens.Clear()
                                 Processar()
-                                Sossegar()
                                 avisos.Add(Mensagens.Single())
                             End Sub
 
