@@ -41,6 +41,8 @@ Public Class AjudaTests
             Next
         Finally
             Forms.frm_ajuda.Close()
+            ' A new Registro window no longer holds what the start decoded: start again.
+            Reiniciar()
         End Try
     End Sub
 

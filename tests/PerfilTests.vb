@@ -111,7 +111,8 @@ Public Class PerfilTests
             Next
         Finally
             File.WriteAllText(Win32, antes)
-            Forms.frm_registrar.Close()
+            ' A new Registro window no longer holds what the start decoded: start again.
+            Reiniciar()
         End Try
     End Sub
 
