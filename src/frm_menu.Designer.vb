@@ -336,6 +336,7 @@ Partial Class frm_menu
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.IsMdiContainer = True
         Me.ClientSize = New System.Drawing.Size(631, 381)
         Me.Controls.Add(Me.w_atual)
         Me.Controls.Add(Me.webaux1)
@@ -344,7 +345,6 @@ Partial Class frm_menu
         Me.Controls.Add(Me.webaux2)
         Me.Controls.Add(Me.MenuStrip)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.IsMdiContainer = True
         Me.MainMenuStrip = Me.MenuStrip
         Me.Name = "frm_menu"
         Me.Text = "."

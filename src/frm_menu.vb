@@ -57,14 +57,6 @@ Public Class frm_menu
         frm_registrar.registro()
         Call esperar(2)
 
-        frm_arquivos.MdiParent = Me
-        wb.MdiParent = Me
-        frm_processa.MdiParent = Me
-        frm_buscadores.MdiParent = Me
-        frm_configuracoes.MdiParent = Me
-        frm_texto.MdiParent = Me
-        frm_estatisticas.MdiParent = Me
-
         Call frm_menu_Resize(Me, e)
 
         contafalsos = 0
@@ -234,6 +226,13 @@ Public Class frm_menu
     End Sub
 
     Private Sub frm_menu_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        frm_arquivos.MdiParent = Me
+        wb.MdiParent = Me
+        frm_processa.MdiParent = Me
+        frm_buscadores.MdiParent = Me
+        frm_configuracoes.MdiParent = Me
+        frm_texto.MdiParent = Me
+        frm_estatisticas.MdiParent = Me
 
         frm_arquivos.Show()
         wb.Show()

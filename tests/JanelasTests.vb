@@ -39,17 +39,6 @@ Public Class JanelasTests
         End Try
     End Sub
 
-    ''' <summary>Runs xdotool on the given screen; its output's first line.</summary>
-    Private Shared Function Xdotool(ByVal tela As String, ByVal argumentos As String) As String
-        Dim psi As New ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        psi.EnvironmentVariables("DISPLAY") = tela
-        Using x = Process.Start(psi)
-            Dim saida = x.StandardOutput.ReadToEnd()
-            x.WaitForExit(10000)
-            Return saida.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault()
-        End Using
-    End Function
-
     <Fact>
     Public Sub Sair_encerra_o_programa()
         ' Sair runs End, so the built program runs as a child on a screen of its own; its menu is laid

@@ -49,6 +49,22 @@ Public Class ProcessaTests
         GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(controle, {New KeyEventArgs(tecla)})
     End Sub
 
+    ''' <summary>A click on the row, then the key, as the user gives them: on the screen, through
+    ''' xdotool, with the main window as large as the screen so that the row shows.</summary>
+    Private Shared Sub Tecla(ByVal grade As DataGridView, ByVal linha As Integer, ByVal tecla As String)
+        Dim m = Forms.frm_menu, antes = m.Bounds
+        m.SetBounds(0, 0, 1280, 1000)
+        Try
+            Application.DoEvents()
+            Dim ponto = grade.PointToScreen(grade.GetCellDisplayRectangle(3, linha, False).Location + New Drawing.Size(5, 5))
+            Xdotool(Environment.GetEnvironmentVariable("DISPLAY"), String.Format("mousemove {0} {1} click 1 key {2}", ponto.X, ponto.Y, tecla))
+            Dim limite = Date.Now.AddSeconds(2)
+            Do While Date.Now < limite : Application.DoEvents() : Threading.Thread.Sleep(20) : Loop
+        Finally
+            m.Bounds = antes
+        End Try
+    End Sub
+
     Private Shared Sub Processar()
         Forms.frm_processa.cmd_processa.PerformClick()
     End Sub
@@ -297,14 +313,14 @@ Public Class ProcessaTests
                 avisa({})
                 avisa(Caixas().Take(4).ToArray())
 
-                ' Delete removes the selected file; the first one, under 10 characters, is refused.
+                ' Delete removes the clicked file; the first one, under 10 characters, is refused.
                 Dim fila = Forms.frm_arquivos.gg
-                fila.CurrentCell = fila.Item(0, 1)
-                Tecla(fila, Keys.Delete)
+                Tecla(fila, 1, "Delete")
                 Assert.Equal({curto}, Coluna(fila, 3))
                 avisa(Caixas().Take(5).ToArray())
 
-                ' With the queue empty.
+                ' With the queue empty. The key is raised here: on a screen with no window manager, the
+                ' message box closed by the test leaves no window with the keyboard's focus.
                 fila.CurrentCell = fila.Item(0, 0)
                 Tecla(fila, Keys.Delete)
                 Assert.Equal(0, fila.RowCount)

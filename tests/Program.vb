@@ -61,6 +61,17 @@ Module Program
         Loop
     End Sub
 
+    ''' <summary>Runs xdotool on the given screen; its output's first line.</summary>
+    Function Xdotool(ByVal tela As String, ByVal argumentos As String) As String
+        Dim psi As New ProcessStartInfo("xdotool", argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        psi.EnvironmentVariables("DISPLAY") = tela
+        Using x = Process.Start(psi)
+            Dim saida = x.StandardOutput.ReadToEnd()
+            x.WaitForExit(10000)
+            Return saida.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault()
+        End Using
+    End Function
+
     ''' <summary>The folder of the test documents.</summary>
     Public ReadOnly Dados As String = Path.Combine(Path.GetDirectoryName(GetType(Program).Assembly.Location), "dados")
 
