@@ -126,8 +126,8 @@ Public Class frm_indexador
                 ' 1 in the next data file. The document that crossed the limit stays whole in the
                 ' file being saved.
                 If Len(t_doc.Text) > 1500000 Then
-                    If cont < 10 Then t_doc.SaveFile("C:\docs\indices\dados0" + Format(cont) + ".dat", RichTextBoxStreamType.PlainText)
-                    If cont >= 10 Then t_doc.SaveFile("C:\docs\indices\dados" + Format(cont) + ".dat", RichTextBoxStreamType.PlainText)
+                    If cont < 10 Then File.WriteAllText("C:\docs\indices\dados0" + Format(cont) + ".dat", t_doc.Text)
+                    If cont >= 10 Then File.WriteAllText("C:\docs\indices\dados" + Format(cont) + ".dat", t_doc.Text)
                     If cont = 99 Then
                         MsgBox("Excedida a quantidade de indexadores ...")
                         t_doc.Text = ""
@@ -148,8 +148,8 @@ Public Class frm_indexador
             End If
         Next
         If Len(t_doc.Text) > 0 Then
-            If cont < 10 Then t_doc.SaveFile("C:\docs\indices\dados0" + Format(cont) + ".dat", RichTextBoxStreamType.PlainText)
-            If cont >= 10 Then t_doc.SaveFile("C:\docs\indices\dados" + Format(cont) + ".dat", RichTextBoxStreamType.PlainText)
+            If cont < 10 Then File.WriteAllText("C:\docs\indices\dados0" + Format(cont) + ".dat", t_doc.Text)
+            If cont >= 10 Then File.WriteAllText("C:\docs\indices\dados" + Format(cont) + ".dat", t_doc.Text)
             t_doc.Text = ""
         End If
         ' The header "[[NN]]{{NNNNNN}}" holds the last data file number and the indexed count.
@@ -157,7 +157,7 @@ Public Class frm_indexador
         t_ind.Text = "[[" + x2 + "]]" + "{{" + Microsoft.VisualBasic.Right("000000" & Format(ind_indexados), 6) + "}}" & vbCrLf + t_ind.Text
         ' As Load does: processing reads ind_arquivos as this number, not the count of files listed.
         ind_arquivos = Val(x2)
-        t_ind.SaveFile("C:\docs\indices\indice.dat", RichTextBoxStreamType.PlainText)
+        File.WriteAllText("C:\docs\indices\indice.dat", t_ind.Text)
         info.Text = "Arquivos indexados"
 
     End Sub

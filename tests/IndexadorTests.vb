@@ -6,12 +6,14 @@ Imports System.IO.Compression
 ''' </summary>
 Public Class IndexadorTests
 
-    ' Sentences of made-up words, the same for the same seed; paragraphs end in CR LF.
+    ' Sentences of made-up words, accented letters among them, the same for the same seed;
+    ' paragraphs end in CR LF.
     Private Shared Function Texto(ByVal semente As Integer, ByVal paragrafos As Integer) As String
+        Const Letras = "abcdefghijklmnopqrstuvwxyzáâãçéêíóôõú"
         Dim r As New Random(semente), s As New Text.StringBuilder
         For p = 1 To paragrafos
             For palavra = 1 To 120
-                For letra = 1 To r.Next(2, 9) : s.Append(ChrW(AscW("a"c) + r.Next(26))) : Next
+                For letra = 1 To r.Next(2, 9) : s.Append(Letras(r.Next(Letras.Length))) : Next
                 s.Append(If(palavra Mod 12 = 0, ". ", " "))
             Next
             s.Append(vbCrLf)
@@ -35,7 +37,7 @@ Public Class IndexadorTests
                     ZipFile.CreateFromDirectory(xml, arq)
                     Directory.Delete(xml, True)
                 Case ".rtf"
-                    File.WriteAllText(arq, "{\rtf1\ansi " & t.Replace(vbCrLf, "\par ") & "}")
+                    File.WriteAllText(arq, "{\rtf1\ansi " & t.Replace(vbCrLf, "\par ") & "}", Text.Encoding.GetEncoding(1252))
                 Case Else
                     File.WriteAllText(arq, t)
             End Select
