@@ -98,16 +98,16 @@ Partial Public Class frm_processa
         qt_total = frm_estatisticas.es.Rows.Count
         ' The strictness text needs at least 4 characters here and 2 above, or Substring throws.
         If frm_configuracoes.cmb_rigor.Text.Substring(0, 4) = "50% " Then
-            ' Removes rows from the end, down to and including index qt_total/2. With 10 rows,
-            ' indices 9 to 5 go and 5 remain.
-            For a As Integer = qt_total - 1 To qt_total / 2 Step -1
+            ' Removes rows from the end, down to and including index qt_total/2 rounded up, so that
+            ' half, rounded up, remain. With 10 rows, indices 9 to 5 go and 5 remain; one row stays.
+            For a As Integer = qt_total - 1 To Math.Ceiling(qt_total / 2) Step -1
                 frm_estatisticas.es.Rows.RemoveAt(a)
             Next
         End If
 
         If frm_configuracoes.cmb_rigor.Text.Substring(0, 4) = "20% " Then
-            ' With 10 rows, indices 9 to 2 are removed and 2 remain.
-            For a As Integer = qt_total - 1 To qt_total / 5 Step -1
+            ' A fifth, rounded up, remains. With 10 rows, indices 9 to 2 are removed and 2 remain.
+            For a As Integer = qt_total - 1 To Math.Ceiling(qt_total / 5) Step -1
                 frm_estatisticas.es.Rows.RemoveAt(a)
             Next
         End If

@@ -294,6 +294,31 @@ Public Class ProcessaTests
     End Sub
 
     <Fact>
+    Public Sub Rigor_50_e_20_por_cento_mantem_o_unico_site_encontrado()
+        Preparado(
+            Sub()
+                Dim site = "http://www.ciencia.example/ciclo-da-agua.html"
+                Enfileirar(Documento("agua.txt", Pagina("agua.txt")))
+                Dim c = Forms.frm_configuracoes
+                c.quantasbuscar.Text = "8" : c.quantaspular.Text = "5"
+                c.cmb_rigor.Text = "50% mais relevante"
+                Processar()
+
+                ' Half of one site, rounded up, is that site: listed, in the report and marked.
+                Dim es = Forms.frm_estatisticas.es
+                Assert.Equal({site}, Coluna(es, 1))
+                Dim texto = LerWord(Path.Combine(Pasta, "agua_ANALISADO.doc")).Texto
+                Assert.Single(Principais(texto))
+                Assert.Contains(" {" & site & "} ", texto)
+
+                ' So is a fifth of it.
+                c.cmb_rigor.Text = "20% mais relevante"
+                c.cmd_povoa.PerformClick()
+                Assert.Equal({site}, Coluna(es, 1))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Processar_avisa_sem_5_buscadores_sem_arquivo_e_com_arquivo_curto_e_Delete_tira_da_fila()
         Preparado(
             Sub()
