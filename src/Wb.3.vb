@@ -15,10 +15,11 @@ Partial Public Class wb
         ' keeps its previous text. acaba is still set at the end.
         On Error Resume Next
         ' DocumentCompleted can fire several times for one page. acaba(1) lets only the first pass
-        ' parse it.
+        ' parse it: it is set before the wait below, whose DoEvents may raise the event again.
         If acaba(1) = True Then
             Exit Sub
         End If
+        acaba(1) = True
         Dim a As Integer
         ' This waits for at most 15 rounds of DoEvents plus espera(1), then parses whatever has
         ' loaded, even if the page is not complete.
@@ -62,7 +63,7 @@ Partial Public Class wb
                 prox3 = Int(InStr(8, UCase(txtdepois), "/SPAN"))
                 ' antes and posini are Strings. Val makes this a numeric comparison, because as
                 ' text "10" sorts before "9".
-                If Val(prox3) < Val(antes) Then
+                If Val(prox3) > 0 And Val(prox3) < Val(antes) Then
                     antes = prox3
                 End If
 
@@ -124,6 +125,7 @@ fim:
         If acaba(5) = True Then
             Exit Sub
         End If
+        acaba(5) = True
         Dim a As Integer
         Do Until w_bing.ReadyState = WebBrowserReadyState.Complete Or a >= 15
             Application.DoEvents()
@@ -159,7 +161,7 @@ fim:
                 txtdepois = Mid(limpatxt, posini + 6, 150)
                 antes = Int(InStr(8, UCase(txtdepois), "</CITE>"))
                 prox3 = Int(InStr(8, txtdepois, " "))
-                If Val(prox3) < Val(antes) Then
+                If Val(prox3) > 0 And Val(prox3) < Val(antes) Then
                     antes = prox3
                 End If
                 If antes > 5 Then
@@ -251,35 +253,35 @@ fim:
             Exit Sub
         End If
         If InStr(UCase(enderecox), "<A>") > 0 Then
-            enderecox = Replace(enderecox, "<A>", "")
+            enderecox = Replace(enderecox, "<A>", "", Compare:=CompareMethod.Text)
         End If
 
         If InStr(UCase(enderecox), "</A>") > 0 Then
-            enderecox = Replace(enderecox, "</A>", "")
+            enderecox = Replace(enderecox, "</A>", "", Compare:=CompareMethod.Text)
         End If
 
         If InStr(UCase(enderecox), "<B>") > 0 Then
-            enderecox = Replace(enderecox, "<B>", "")
+            enderecox = Replace(enderecox, "<B>", "", Compare:=CompareMethod.Text)
         End If
 
         If InStr(UCase(enderecox), "</B>") > 0 Then
-            enderecox = Replace(enderecox, "</B>", "")
+            enderecox = Replace(enderecox, "</B>", "", Compare:=CompareMethod.Text)
         End If
 
         If InStr(UCase(enderecox), "<STRONG>") > 0 Then
-            enderecox = Replace(enderecox, "<STRONG>", "")
+            enderecox = Replace(enderecox, "<STRONG>", "", Compare:=CompareMethod.Text)
         End If
 
         If InStr(UCase(enderecox), "</STRONG>") > 0 Then
-            enderecox = Replace(enderecox, "</STRONG>", "")
+            enderecox = Replace(enderecox, "</STRONG>", "", Compare:=CompareMethod.Text)
         End If
 
         If InStr(UCase(enderecox), "<SPAN>") > 0 Then
-            enderecox = Replace(enderecox, "<SPAN>", "")
+            enderecox = Replace(enderecox, "<SPAN>", "", Compare:=CompareMethod.Text)
         End If
 
         If InStr(UCase(enderecox), "</SPAN>") > 0 Then
-            enderecox = Replace(enderecox, "</SPAN>", "")
+            enderecox = Replace(enderecox, "</SPAN>", "", Compare:=CompareMethod.Text)
         End If
         ' Tags are stripped first, so a wrapping "</B>" cannot hide a ".JS" ending.
         If Microsoft.VisualBasic.Right(UCase(enderecox), 3) = ".JS" Then
@@ -301,6 +303,7 @@ fim:
         If acaba(2) = True Then
             Exit Sub
         End If
+        acaba(2) = True
         Dim a As Integer
         Do Until w_yahoo.ReadyState = WebBrowserReadyState.Complete Or a >= 15
             Application.DoEvents()
@@ -332,7 +335,7 @@ fim:
                 txtdepois = Mid(limpatxt, posini + 7, 150)
                 antes = Int(InStr(8, UCase(txtdepois), "</SPAN>"))
                 prox3 = Int(InStr(8, txtdepois, " "))
-                If Val(prox3) < Val(antes) Then
+                If Val(prox3) > 0 And Val(prox3) < Val(antes) Then
                     antes = prox3
                 End If
                 If antes > 5 Then
@@ -382,6 +385,7 @@ fim:
         If acaba(6) = True Then
             Exit Sub
         End If
+        acaba(6) = True
         Dim a As Integer
         Do Until w_entire.ReadyState = WebBrowserReadyState.Complete Or a >= 15
             Application.DoEvents()

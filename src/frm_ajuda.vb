@@ -11,7 +11,7 @@ Public Class frm_ajuda
     ''' Each test compares the whole title exactly and case-sensitively. The designer title "."
     ''' matches no topic, so the page stays blank unless the caller sets a listed title first.
     ''' </summary>
-    Private Sub frm_ajuda_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frm_ajuda_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' These are separate Ifs, not ElseIf, but the titles are all different, so at most one
         ' Navigate runs.
@@ -24,11 +24,11 @@ Public Class frm_ajuda
         End If
 
         If Me.Text = "Informes on-line" Then
-            wba.Navigate("http://www.helpdesk.example/inf_proposta.php", Nothing, Nothing, sHeaders)
+            wba.Navigate("http://www.helpdesk.example/inf_informes.php", Nothing, Nothing, sHeaders)
         End If
 
         If Me.Text = "Proposta de Análise" Then
-            wba.Navigate("http://www.helpdesk.example/inf_informes.php", Nothing, Nothing, sHeaders)
+            wba.Navigate("http://www.helpdesk.example/inf_proposta.php", Nothing, Nothing, sHeaders)
         End If
 
         If Me.Text = "Buscadores" Then

@@ -8,6 +8,7 @@ Public Class frm_arquivos
         frm_ajuda.Show()
         ' sHeaders is passed as the additional request headers for the help page.
         frm_ajuda.wba.Navigate("http://www.helpdesk.example/inf_arquivos.php", Nothing, Nothing, sHeaders)
+        e.Cancel = True
     End Sub
 
     ''' <summary>

@@ -5,12 +5,13 @@
 Public Class frm_buscadores
 
     ''' <summary>
-    ''' e.Cancel is left unset, so after the help page opens Windows Forms still enters its
+    ''' e.Cancel is set, so after the help page opens Windows Forms does not enter its
     ''' question-mark help mode.
     ''' </summary>
     Private Sub frm_buscadores_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         Plagiarism15.frm_ajuda.Show()
         Plagiarism15.frm_ajuda.wba.Navigate("http://www.detector.example/inf_buscadores.php", Nothing, Nothing, sHeaders)
+        e.Cancel = True
     End Sub
 
     ''' <summary>

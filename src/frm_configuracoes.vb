@@ -31,6 +31,7 @@ Public Class frm_configuracoes
         ' Shows the help form before navigating its browser, so the page loads into a visible
         ' window.
         frm_ajuda.wba.Navigate("http://www.helpsite.example/inf_configuracoes.php", Nothing, Nothing, sHeaders)
+        e.Cancel = True
 
 
     End Sub
@@ -292,17 +293,17 @@ Public Class frm_configuracoes
         cadeia += "111111"
 
         ' Pads each number to two digits, for example "8" becomes "08" and "15" stays "15". Text
-        ' of three or more characters keeps only the last two. An empty box gives just "0", which
-        ' makes the string one character shorter.
-        cadeia += Strings.Right("0" + quantasbuscar.Text, 2)
-        cadeia += Strings.Right("0" + quantaspular.Text, 2)
-        cadeia += Strings.Right("0" + considerarresumo.Text, 2)
-        cadeia += Strings.Right("0" + temporesposta.Text, 2)
+        ' of three or more characters keeps only the last two. An empty box gives "00", so the
+        ' string keeps its length.
+        cadeia += Strings.Right("00" + quantasbuscar.Text, 2)
+        cadeia += Strings.Right("00" + quantaspular.Text, 2)
+        cadeia += Strings.Right("00" + considerarresumo.Text, 2)
+        cadeia += Strings.Right("00" + temporesposta.Text, 2)
 
 
         dd_web = "http://www.configsite.example/chamadas.php?acao=salva_config&"
-        dd_web = dd_web + "ds_nome=" + frm_registrar.o_nome.Text + "&"
-        dd_web = dd_web + "ds_email=" + frm_registrar.o_email.Text + "&"
+        dd_web = dd_web + "ds_nome=" + Uri.EscapeDataString(frm_registrar.o_nome.Text) + "&"
+        dd_web = dd_web + "ds_email=" + Uri.EscapeDataString(frm_registrar.o_email.Text) + "&"
         dd_web = dd_web + "ds_config=" + cadeia
         ' WebBrowser.Navigate returns before the request finishes, and nothing here waits for or
         ' checks the reply.

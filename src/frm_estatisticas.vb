@@ -7,6 +7,7 @@ Public Class frm_estatisticas
         frm_ajuda.Show()
         frm_ajuda.wba.Navigate("http://www.helpdesk.example/inf_estatisticas.php", _
       Nothing, Nothing, (sHeaders))
+        e.Cancel = True
         Return
 
     End Sub
@@ -44,41 +45,41 @@ Public Class frm_estatisticas
 
     Private Sub frm_estatisticas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Columns are addressed by position, so the designer order of Column2, Column3 and Column4
-        ' must be kept; other languages keep the designer names.
+        ' must be kept; other languages keep the designer headers.
         If linguas = "English" Then
-            Me.es.Columns(0).Name = "Times"
-            Me.es.Columns(1).Name = "Link"
-            Me.es.Columns(2).Name = "Address"
+            Me.es.Columns(0).HeaderText = "Times"
+            Me.es.Columns(1).HeaderText = "Address"
+            Me.es.Columns(2).HeaderText = "Link"
             Me.Text = "Statistics of income"
         End If
         If linguas = "Español" Then
-            Me.es.Columns(0).Name = "Veces"
-            Me.es.Columns(1).Name = "Link"
-            Me.es.Columns(2).Name = "Local"
+            Me.es.Columns(0).HeaderText = "Veces"
+            Me.es.Columns(1).HeaderText = "Link"
+            Me.es.Columns(2).HeaderText = "Local"
             Me.Text = "Estadísticas de ingresos"
         End If
         If linguas = "Português" Then
-            Me.es.Columns(0).Name = "Vezes"
-            Me.es.Columns(1).Name = "Endereço"
-            Me.es.Columns(2).Name = "Local"
+            Me.es.Columns(0).HeaderText = "Vezes"
+            Me.es.Columns(1).HeaderText = "Endereço"
+            Me.es.Columns(2).HeaderText = "Local"
             Me.Text = "Estatísticas do resultado"
         End If
         If linguas = "Deutsch" Then
-            Me.es.Columns(0).Name = "Zeiten"
-            Me.es.Columns(1).Name = "Acdresse"
-            Me.es.Columns(2).Name = "Local"
+            Me.es.Columns(0).HeaderText = "Zeiten"
+            Me.es.Columns(1).HeaderText = "Acdresse"
+            Me.es.Columns(2).HeaderText = "Local"
             Me.Text = "Statistik des Einkommens"
         End If
         If linguas = "Italiano" Then
-            Me.es.Columns(0).Name = "Times"
-            Me.es.Columns(1).Name = "Indirizzo"
-            Me.es.Columns(2).Name = "Local"
+            Me.es.Columns(0).HeaderText = "Times"
+            Me.es.Columns(1).HeaderText = "Indirizzo"
+            Me.es.Columns(2).HeaderText = "Local"
             Me.Text = "Statistiche di reddito"
         End If
         If linguas = "Français" Then
-            Me.es.Columns(0).Name = "Times"
-            Me.es.Columns(1).Name = "Adresse"
-            Me.es.Columns(2).Name = "Local"
+            Me.es.Columns(0).HeaderText = "Times"
+            Me.es.Columns(1).HeaderText = "Adresse"
+            Me.es.Columns(2).HeaderText = "Local"
             Me.Text = "Statistiques sur le revenu"
         End If
     End Sub

@@ -73,8 +73,8 @@ Public Class frm_indexador
                 exibeArvoreDiretorio(nomeDir, exibeArquivos, nivel + 1)
                 ind_arquivos = ind_arquivos - 1
             Next
-        Catch
-            Throw New Exception("ocorreu um erro")
+        Catch ex As Exception
+            MsgBox("ocorreu um erro: " & ex.Message)
         End Try
     End Sub
 

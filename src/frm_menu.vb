@@ -25,7 +25,7 @@ Public Class frm_menu
                 oo_login.Text = saida
                 o_senha = InputBox("PassWord : " + saida + " ?")
                 Dim senha As String = saida + ":" + o_senha
-                sHeaders = "Authorization: Basic: " + System.Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(senha)) + vbCrLf
+                sHeaders = "Authorization: Basic " + System.Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(senha)) + vbCrLf
             End If
         End If
     End Sub
@@ -66,9 +66,13 @@ Public Class frm_menu
 
         frm_buscadores.Text = "Carregando os falsos ..."
         webaux1.Navigate("http://www.detector.example/falsos.html", Nothing, Nothing, sHeaders)
-        Do While contafalsos = 0
+        ' A page that fails or lists nothing leaves contafalsos at 0: after 15 waits the mirror
+        ' and then the built-in list below are used.
+        Dim esperas As Integer
+        Do While contafalsos = 0 And esperas < 15
             espera(10)
             Application.DoEvents()
+            esperas = esperas + 1
         Loop
 
         If contafalsos < 5 Then
@@ -119,8 +123,8 @@ Public Class frm_menu
 
         Dim buscar As String
         buscar = "http://www.detector.example/chamadas.php?acao=le_config&"
-        buscar = buscar & "ds_nome=" & frm_registrar.o_nome.Text & "&"
-        buscar = buscar & "ds_email=" & frm_registrar.o_email.Text
+        buscar = buscar & "ds_nome=" & Uri.EscapeDataString(frm_registrar.o_nome.Text) & "&"
+        buscar = buscar & "ds_email=" & Uri.EscapeDataString(frm_registrar.o_email.Text)
         w_banco.Navigate(buscar, Nothing, Nothing, sHeaders)
         frm_buscadores.Text = "Defina os buscadores a utilizar ..."
         frm_registrar.Close()
@@ -476,10 +480,10 @@ Public Class frm_menu
                 Exit Sub
             End If
             If Conteudo_pagina.Length > 800 Then
-                Do While InStr(Conteudo_pagina, "<TD>") > 0
+                Do While InStr(Conteudo_pagina, "<td>") > 0
                     i = i + 1
-                    posistart = InStr(Conteudo_pagina, "<TD>")
-                    posiend = InStr(Conteudo_pagina, "</TD>")
+                    posistart = InStr(Conteudo_pagina, "<td>")
+                    posiend = InStr(Conteudo_pagina, "</td>")
                     valor = Conteudo_pagina.Substring(posistart + 3, posiend - posistart - 4)
                     ofalso(i) = valor
                     Conteudo_pagina = Strings.Right(Conteudo_pagina, Conteudo_pagina.Length - posiend - 2)
@@ -1198,6 +1202,7 @@ Public Class frm_menu
             AboutToolStripMenuItem.Text = "A propos"
             Me.Text = "Plagiat Combat " & Application.ProductVersion
         End If
+        nome_aplicacao = Me.Text
 
         If linguas = "English" Then
             frm_arquivos.gg.Columns(0).HeaderText = "Date"
@@ -1233,8 +1238,8 @@ Public Class frm_menu
             
 
             frm_estatisticas.es.Columns(0).HeaderText = "Times"
-            frm_estatisticas.es.Columns(1).HeaderText = "Link"
-            frm_estatisticas.es.Columns(2).HeaderText = "Address"
+            frm_estatisticas.es.Columns(1).HeaderText = "Address"
+            frm_estatisticas.es.Columns(2).HeaderText = "Link"
             frm_estatisticas.Text = "Statistics of income"
 
             frm_processa.Label8.Text = "Elapsed Time"
@@ -1556,8 +1561,11 @@ Public Class frm_menu
 
         posistart = InStr(Conteudo_pagina, "<BUSCADORES>")
         posiend = InStr(Conteudo_pagina, "</BUSCADORES>")
-        valor = Conteudo_pagina.Substring(posistart + 11, posiend - posistart - 12)
-        carregabuscadores(valor)
+        ' A page without the tag (an error page, an empty reply) keeps the engines as they are.
+        If posistart > 0 And posiend > posistart Then
+            valor = Conteudo_pagina.Substring(posistart + 11, posiend - posistart - 12)
+            carregabuscadores(valor)
+        End If
 
 
     End Sub

@@ -29,8 +29,8 @@ Partial Public Class frm_processa
             If linguas = "Español" Then MsgBox("Debe tener al menos 5 buscadores! Seleccionar un poco más ...") : Exit Sub
             If linguas = "Português" Then MsgBox("Precisa ter no mínimo 5 buscadores ! Selecione mais alguns ...") : Exit Sub
             If linguas = "Deutsch" Then MsgBox("Muss mindestens 5 Suchende! Wählen Sie etwas mehr ...") : Exit Sub
-            If linguas = "Italiano" Then MsgBox("Doit avoir au moins 5 demandeurs! Sélectionnez un peu plus ...") : Exit Sub
-            If linguas = "Français" Then MsgBox("Deve avere almeno 5 cercatori! Selezionare un po 'più ...") : Exit Sub
+            If linguas = "Italiano" Then MsgBox("Deve avere almeno 5 cercatori! Selezionare un po 'più ...") : Exit Sub
+            If linguas = "Français" Then MsgBox("Doit avoir au moins 5 demandeurs! Sélectionnez un peu plus ...") : Exit Sub
 
             ' Leaves even when linguas matches none of the languages above.
             Exit Sub
@@ -63,8 +63,8 @@ Partial Public Class frm_processa
         If linguas = "Español" And fazconta < 5 Then MsgBox("Debe tener al menos 5 buscadores! Seleccionar un poco más ...") : Exit Sub
         If linguas = "Português" And fazconta < 5 Then MsgBox("Precisa ter no mínimo 5 buscadores ! Selecione mais alguns ...") : Exit Sub
         If linguas = "Deutsch" And fazconta < 5 Then MsgBox("Muss mindestens 5 Suchende! Wählen Sie etwas mehr ...") : Exit Sub
-        If linguas = "Italiano" And fazconta < 5 Then MsgBox("Doit avoir au moins 5 demandeurs! Sélectionnez un peu plus ...") : Exit Sub
-        If linguas = "Français" And fazconta < 5 Then MsgBox("Deve avere almeno 5 cercatori! Selezionare un po 'più ...") : Exit Sub
+        If linguas = "Italiano" And fazconta < 5 Then MsgBox("Deve avere almeno 5 cercatori! Selezionare un po 'più ...") : Exit Sub
+        If linguas = "Français" And fazconta < 5 Then MsgBox("Doit avoir au moins 5 demandeurs! Sélectionnez un peu plus ...") : Exit Sub
 
         ajustazoom()
 
@@ -86,11 +86,14 @@ Partial Public Class frm_processa
             objword = CreateObject("Word.Application")
 
             ' The third argument opens the file read-only. Word quits as soon as the text is
-            ' copied.
-            objword.Documents.Open(frm_arquivos.gg.Item(3, 0).Value, , True)
+            ' copied, or when the file cannot be opened.
+            Try
+                objword.Documents.Open(frm_arquivos.gg.Item(3, 0).Value, , True)
 
-            frm_texto.rtf.Text = objword.activedocument.Content.Text
-            objword.Quit()
+                frm_texto.rtf.Text = objword.activedocument.Content.Text
+            Finally
+                objword.Quit()
+            End Try
             objword = Nothing
 
             ' tamanhototal holds the character count as text, and the code below reads it through
@@ -269,11 +272,11 @@ Partial Public Class frm_processa
         previsto.Text = " Calculando ..." : tama = Val(tamanhototal.Text)
         ' Maximum is in tens of characters: 20000 characters give 2000. The request built here
         ' reports the start of each analysis through w_banco. It carries the registered name and
-        ' e-mail, the full file path, the size and version 15.
+        ' e-mail, the full file path (each escaped), the size and version 15.
         sli.Maximum = Val(tamanhototal.Text) / 10 : dd_web = "http://www.stats-server.example/chamadas.php?acao=inicio&"
-        dd_web = dd_web + "ds_nome=" + frm_registrar.o_nome.Text + "&"
-        dd_web = dd_web + "ds_email=" + frm_registrar.o_email.Text + "&"
-        dd_web = dd_web + "ds_arquivo=" + o_diretorio.Text + o_arquivo.Text + "&"
+        dd_web = dd_web + "ds_nome=" + Uri.EscapeDataString(frm_registrar.o_nome.Text) + "&"
+        dd_web = dd_web + "ds_email=" + Uri.EscapeDataString(frm_registrar.o_email.Text) + "&"
+        dd_web = dd_web + "ds_arquivo=" + Uri.EscapeDataString(o_diretorio.Text + o_arquivo.Text) + "&"
         dd_web = dd_web + "vl_tamanho=" + tamanhototal.Text + "&"
         dd_web = dd_web + "vl_versao=" + "15"
 
@@ -755,9 +758,9 @@ laco4:
             If linguas = "English" Then frm_estatisticas.Text = "Grand total of detected sites: " + Str(e_encontrou) + ".          " + "Possible sources of plagiarism: " + Format(contar, "")
             If linguas = "Español" Then frm_estatisticas.Text = "Total general de los sitios detectados: " + Str(e_encontrou) + ".          " + "Las posibles fuentes de plagio: " + Format(contar, "")
             If linguas = "Português" Then frm_estatisticas.Text = "Total geral de sites detectados: " + Str(e_encontrou) + ".          " + "Possíveis fontes de plágio: " + Format(contar, "")
-            If linguas = "Deutsch" Then frm_estatisticas.Text = "Gesamtsumme der festgestellten Websites: " + Str(e_encontrou) + ".          " + "Possible sources of plagiarism: " + Format(contar, "")
-            If linguas = "Italiano" Then frm_estatisticas.Text = "Gran totale dei siti rilevati: " + Str(e_encontrou) + ".          " + "Las posibles fuentes de plagio: " + Format(contar, "")
-            If linguas = "Français" Then frm_estatisticas.Text = "Total des sites détectés: " + Str(e_encontrou) + ".          " + "Possíveis fontes de plágio: " + Format(contar, "")
+            If linguas = "Deutsch" Then frm_estatisticas.Text = "Gesamtsumme der festgestellten Websites: " + Str(e_encontrou) + ".          " + "Mögliche Quellen für Plagiate: " + Format(contar, "")
+            If linguas = "Italiano" Then frm_estatisticas.Text = "Gran totale dei siti rilevati: " + Str(e_encontrou) + ".          " + "Possibili fonti di plagio: " + Format(contar, "")
+            If linguas = "Français" Then frm_estatisticas.Text = "Total des sites détectés: " + Str(e_encontrou) + ".          " + "Sources possibles de plagiat: " + Format(contar, "")
 
             frm_estatisticas.Refresh()
             ' parar ends the loop after this phrase and leads to the partial-report question.

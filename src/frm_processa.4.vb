@@ -140,7 +140,7 @@ Partial Public Class frm_processa
 
         dd_web = dd_web & "cd_execucao=" & Format(cd_execucao_banco, "") & "&"
         dd_web = dd_web & "vl_suspeitos=" & Format(valento, "") & "&"
-        dd_web = dd_web & "ds_resultado=" & Format(fazconta, "") & " sites mais suspeitos:" & oracao
+        dd_web = dd_web & "ds_resultado=" & Uri.EscapeDataString(Format(fazconta, "") & " sites mais suspeitos:" & oracao)
         ' The request is cut to 4060 characters, so a long list can end in the middle of an entry.
         dd_web = Strings.Left(dd_web, 4060)
         frm_menu.w_banco.Navigate(dd_web, Nothing, Nothing, sHeaders)

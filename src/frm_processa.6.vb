@@ -46,15 +46,15 @@ Partial Public Class frm_processa
         If (Microsoft.VisualBasic.Right(o_diretorio.Text, 1) = "\") Then
             fins = o_diretorio.Text + o_arquivo.Text
         End If
-        ' The last four characters are replaced with a language suffix, so "C:\x\tese.doc" becomes
-        ' "C:\x\tese_ANALYZED.doc" in English; an unlisted language keeps the Portuguese suffix.
-        file = Strings.Left(fins, Len(fins) - 4) & "_ANALISADO.doc"
-        If linguas = "English" Then file = Strings.Left(fins, Len(fins) - 4) & "_ANALYZED.doc"
-        If linguas = "Español" Then file = Strings.Left(fins, Len(fins) - 4) & "_ANALIZADO.doc"
-        If linguas = "Português" Then file = Strings.Left(fins, Len(fins) - 4) & "_ANALISADO.doc"
-        If linguas = "Deutsch" Then file = Strings.Left(fins, Len(fins) - 4) & "_analysiert.doc"
-        If linguas = "Italiano" Then file = Strings.Left(fins, Len(fins) - 4) & "_analizzato.doc"
-        If linguas = "Français" Then file = Strings.Left(fins, Len(fins) - 4) & "_analyse.doc"
+        ' The extension from the last dot is replaced with a language suffix, so "C:\x\tese.docx"
+        ' becomes "C:\x\tese_ANALYZED.doc" in English; an unlisted language keeps the Portuguese suffix.
+        file = Strings.Left(fins, InStrRev(fins, ".") - 1) & "_ANALISADO.doc"
+        If linguas = "English" Then file = Strings.Left(fins, InStrRev(fins, ".") - 1) & "_ANALYZED.doc"
+        If linguas = "Español" Then file = Strings.Left(fins, InStrRev(fins, ".") - 1) & "_ANALIZADO.doc"
+        If linguas = "Português" Then file = Strings.Left(fins, InStrRev(fins, ".") - 1) & "_ANALISADO.doc"
+        If linguas = "Deutsch" Then file = Strings.Left(fins, InStrRev(fins, ".") - 1) & "_analysiert.doc"
+        If linguas = "Italiano" Then file = Strings.Left(fins, InStrRev(fins, ".") - 1) & "_analizzato.doc"
+        If linguas = "Français" Then file = Strings.Left(fins, InStrRev(fins, ".") - 1) & "_analyse.doc"
         ' Word edits only this copy; the file the user picked is left unchanged.
         FileCopy(fins, file)
 
@@ -241,9 +241,8 @@ Partial Public Class frm_processa
         If linguas = "Deutsch" Then soma = soma & "Report-Datei: " + o_arquivo.Text + " em "
         If linguas = "Italiano" Then soma = soma & "Segnala un file: " + o_arquivo.Text + " em "
         If linguas = "Français" Then soma = soma & "Rapport de fichier: " + o_arquivo.Text + " em "
-        ' The date is written as an OLE Automation day count, not a formatted date, and Str puts a
-        ' space before a positive number.
-        soma = soma + Str(Today.ToOADate()) + Chr(13) + Chr(10)
+        ' The date is written in the short form of the user's culture.
+        soma = soma + Today.ToShortDateString() + Chr(13) + Chr(10)
         soma = soma & Chr(13) + Chr(10) + "Use : "
         ' Both Checked and Indeterminate boxes count as in use, and each adds one line with its
         ' count text and engine name.

@@ -14,6 +14,7 @@ Partial Public Class frm_processa
 
         frm_ajuda.Show()
         frm_ajuda.wba.Navigate("http://www.docs-portal.example/inf_processamento.php", Nothing, Nothing, sHeaders)
+        e.Cancel = True
 
 
     End Sub

@@ -28,10 +28,10 @@ Partial Public Class frm_processa
         GC.WaitForPendingFinalizers()
         If Environment.OSVersion.Platform = PlatformID.Win32NT Then
             ' Passing -1 for both sizes asks Windows to trim the working set as far as it can.
-            SetProcessWorkingSetSize(System.Diagnostics.Process.GetCurrentProcess.Handle, -1, -1)
+            SetProcessWorkingSetSize(System.Diagnostics.Process.GetCurrentProcess.Handle, New IntPtr(-1), New IntPtr(-1))
         End If
     End Sub
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal process As IntPtr, ByVal minimumWorkingSetSize As Integer, ByVal maximumWorkingSetSize As Integer) As Integer
+    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal process As IntPtr, ByVal minimumWorkingSetSize As IntPtr, ByVal maximumWorkingSetSize As IntPtr) As Integer
     Public Sub ajustazoom()
         ' Each view is zoomed on its own, so a call that fails skips to the next view instead of
         ' stopping the rest.

@@ -20,6 +20,7 @@ Public Class frm_registrar
     Private Sub frm_registro_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         frm_ajuda.Show()
         frm_ajuda.wba.Navigate("http://www.product-site.example/inf_registro.php", Nothing, Nothing, sHeaders)
+        e.Cancel = True
     End Sub
 
     Private Sub frm_registro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -110,7 +111,7 @@ Public Class frm_registrar
                 frm_menu.oo_login.Text = senha1
                 o_senha = InputBox("Qual a senha do usuario " + (senha1) + " ?")
                 pp = senha1 + ":" + o_senha
-                sHeaders = "Authorization: Basic: " & Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(pp)) & vbCrLf
+                sHeaders = "Authorization: Basic " & Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(pp)) & vbCrLf
             End If
         End If
         senha1 = ""

@@ -6,6 +6,7 @@ Public Class frm_texto
     Private Sub frm_texto_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         frm_ajuda.Show()
         frm_ajuda.wba.Navigate("http://www.help.example/inf_texto.php", Nothing, Nothing, sHeaders)
+        e.Cancel = True
     End Sub
 
     Private Sub frm_texto_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -39,8 +39,9 @@ Partial Public Class wb
     Private Overloads Sub w_duck_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles w_duck.DocumentCompleted
         On Error Resume Next
         ' DocumentCompleted can fire more than once per search, so acaba(3) makes sure the results
-        ' are parsed only once.
+        ' are parsed only once. It is set before the wait, whose DoEvents may raise the event again.
         If acaba(3) = True Then Exit Sub
+        acaba(3) = True
         Dim c_espera As Integer
         ' And binds tighter than Or. The loop ends when the page is complete and idle, or after 15
         ' passes of about 100 ms each, roughly 1.5 s.
@@ -79,7 +80,7 @@ Partial Public Class wb
                 parte1 = Mid(estudo, part + 7, 150)
                 parte3 = Int(InStr(8, parte1, Chr(34)))
                 prox3 = Int(InStr(8, parte1, " ")) 'para colocar depois do endereco
-                If Val(prox3) < Val(parte3) Then parte3 = prox3
+                If Val(prox3) > 0 And Val(prox3) < Val(parte3) Then parte3 = prox3
                 If parte3 > 5 Then enderecox = Strings.Left(parte1, parte3 - 1)
                 If parte3 = 0 And prox3 > 5 Then enderecox = Strings.Left(parte1, prox3 - 1)
                 ' Jumps 50 characters past this HREF, so no other HREF inside that span is
@@ -130,6 +131,7 @@ L0:
     Private Overloads Sub w_alhea_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles w_alhea.DocumentCompleted
         On Error Resume Next
         If acaba(4) = True Then Exit Sub
+        acaba(4) = True
         Dim c_espera As Integer
         Do Until w_alhea.ReadyState = WebBrowserReadyState.Complete And w_alhea.IsBusy = False Or c_espera >= 15
             Application.DoEvents()
@@ -163,7 +165,7 @@ L0:
                 parte1 = Mid(estudo, part + 1, 255)
                 parte3 = Int(InStr(8, UCase(parte1), "</A"))
                 prox3 = Int(InStr(8, parte1, " ")) 'para colocar depois do endereco
-                If Val(prox3) < Val(parte3) Then parte3 = prox3
+                If Val(prox3) > 0 And Val(prox3) < Val(parte3) Then parte3 = prox3
                 If parte3 > 5 Then enderecox = Strings.Left(parte1, parte3 - 1)
                 If parte3 = 0 And prox3 > 5 Then enderecox = Strings.Left(parte1, prox3 - 1)
                 estudo = Mid(estudo, part + 30, 99999)

@@ -25,7 +25,7 @@ Partial Public Class wb
                 aa = Mid(n, n2 + 7, 300)
                 n3 = Int(InStr(8, aa, " "))
                 prox3 = Int(InStr(8, aa, Chr(34)))
-                If Val(prox3) < Val(n3) Then n3 = prox3
+                If Val(prox3) > 0 And Val(prox3) < Val(n3) Then n3 = prox3
                 If n3 > 5 Then enderecox = Strings.Left(aa, n3 - 1)
                 If n3 = 0 And prox3 > 5 Then enderecox = Strings.Left(aa, prox3 - 1)
                 ' Jumping 30 characters past the match keeps the same HREF from being found again
@@ -72,11 +72,12 @@ ll:
 #Region "blekko"
     ''' <summary>
     ''' DocumentCompleted can fire more than once per search. acaba(12) lets the page be parsed only
-    ''' once.
+    ''' once: it is set before the wait, whose DoEvents may raise the event again.
     ''' </summary>
     Private Sub w_blekko_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles w_blekko.DocumentCompleted
         On Error Resume Next
         If acaba(12) = True Then Exit Sub
+        acaba(12) = True
         Dim n As Integer
         ' Waits at most 15 rounds for the page to finish, then reads whatever has loaded.
         While w_blekko.ReadyState <> WebBrowserReadyState.Complete And n < 15
@@ -111,7 +112,7 @@ ll:
                 n3 = Int(InStr(8, aa, " "))
                 n3 = Int(InStr(8, aa, Chr(34)))
                 If Val(prox3) > 0 Then prox3 = Int(InStr(8, aa, Chr(34) & ">"))
-                If Val(prox3) < Val(n3) Then n3 = prox3
+                If Val(prox3) > 0 And Val(prox3) < Val(n3) Then n3 = prox3
                 If n3 > 5 Then enderecox = Strings.Left(aa, n3 - 1)
                 If n3 = 0 And prox3 > 5 Then enderecox = Strings.Left(aa, prox3 - 1)
                 n = Mid(n, n2 + 30, 99999)
@@ -146,6 +147,7 @@ ll:
     Private Sub w_wow_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles w_wow.DocumentCompleted
         On Error Resume Next
         If acaba(13) = True Then Exit Sub
+        acaba(13) = True
         Dim n As Integer
         ' Same wait limit of 15 rounds as the other engines.
         While w_wow.ReadyState <> WebBrowserReadyState.Complete And n < 15
@@ -217,6 +219,7 @@ ll:
     Private Sub w_contenko_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles w_contenko.DocumentCompleted
         On Error Resume Next
         If acaba(14) = True Then Exit Sub
+        acaba(14) = True
         Dim n As Integer
         While w_contenko.ReadyState <> WebBrowserReadyState.Complete And n < 15
             Application.DoEvents()
@@ -287,6 +290,7 @@ ll:
     Private Sub w_start_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles w_start.DocumentCompleted
         On Error Resume Next
         If acaba(15) = True Then Exit Sub
+        acaba(15) = True
         Dim n As Integer
         While w_start.ReadyState <> WebBrowserReadyState.Complete And n < 15
             Application.DoEvents()

@@ -81,9 +81,10 @@ fim:
         On Error Resume Next
 
         ' DocumentCompleted can fire more than once per navigation. acaba(16) lets only the first
-        ' call parse, and it is set even when the page yields nothing, since On Error Resume Next
-        ' carries on past failures.
+        ' call parse: it is set before the wait, whose DoEvents may raise the event again, so it is
+        ' set even when the page yields nothing.
         If Not (acaba(16)) Then
+            acaba(16) = True
             Dim indo As Integer
             ' Gives the page at most 15 espera(1) calls to finish loading. DoEvents keeps messages
             ' flowing so ReadyState can advance meanwhile.
@@ -161,6 +162,7 @@ fim:
         On Error Resume Next
 
         If Not (acaba(11)) Then
+            acaba(11) = True
             Dim indo As Integer
             Do While w_aol.ReadyState <> WebBrowserReadyState.Complete And indo < 15
                 Application.DoEvents()
@@ -230,6 +232,7 @@ fim:
         On Error Resume Next
 
         If Not (acaba(10)) Then
+            acaba(10) = True
             Dim indo As Integer
             ' This page gets up to 70 waits instead of 15, and its whole body is parsed rather
             ' than one element.
@@ -301,6 +304,7 @@ fim:
         On Error Resume Next
 
         If Not (acaba(9)) Then
+            acaba(9) = True
             Dim indo As Integer
             Do While w_web.ReadyState <> WebBrowserReadyState.Complete And indo < 15
                 Application.DoEvents()

@@ -26,6 +26,7 @@ Partial Public Class wb
         If acaba(7) Then
             Exit Sub
         End If
+        acaba(7) = True
         Dim atraso As Integer
 
         ' ReadyState = Complete = True compares the state first and then that Boolean with True.
@@ -46,8 +47,8 @@ Partial Public Class wb
             separa_google()
             frm_buscadores.inf7.Refresh()
         End If
-        ' acaba(7) is set only after extraction, so later DocumentCompleted events for this
-        ' browser do nothing.
+        ' acaba(7) is set before the wait above too, so later DocumentCompleted events for this
+        ' browser, raised in that wait's DoEvents or after, do nothing.
         acaba(7) = True
     End Sub
 
@@ -90,7 +91,7 @@ Partial Public Class wb
                 If endantes = 0 And prox3 > 5 Then
                     enderecox = Strings.Left(depois, prox3 - 1)
                 End If
-                If enderecox.Substring(0, 3) = "BR&" Then
+                If Strings.Left(enderecox, 3) = "BR&" Then
                     enderecox = ""
                 End If
 
@@ -159,6 +160,7 @@ fim:
         If acaba(8) Then
             Exit Sub
         End If
+        acaba(8) = True
         Dim atraso As Integer
 
         Do Until w_googlea.ReadyState = WebBrowserReadyState.Complete = True Or atraso >= 15
@@ -211,7 +213,7 @@ fim:
                 If endantes = 0 And prox3 > 5 Then
                     enderecox = Strings.Left(depois, prox3 - 1)
                 End If
-                If enderecox.Substring(0, 3) = "BR&" Then
+                If Strings.Left(enderecox, 3) = "BR&" Then
                     enderecox = ""
                 End If
                 r = Mid(r, y + 30, 99999)
@@ -257,6 +259,7 @@ fim:
         If acaba(17) Then
             Exit Sub
         End If
+        acaba(17) = True
         Dim atraso As Integer
 
         Do Until w_ixquick.ReadyState = WebBrowserReadyState.Complete = True Or atraso >= 15
@@ -306,7 +309,7 @@ fim:
                 If endantes = 0 And prox3 > 5 Then
                     enderecox = Strings.Left(depois, prox3 - 1)
                 End If
-                If enderecox.Substring(0, 3) = "BR&" Then
+                If Strings.Left(enderecox, 3) = "BR&" Then
                     enderecox = ""
                 End If
                 ' A larger step of 80 characters is taken after each IxQuick href.
@@ -352,6 +355,7 @@ fim:
         If acaba(18) Then
             Exit Sub
         End If
+        acaba(18) = True
 
         Dim atraso As Integer
 
@@ -397,9 +401,9 @@ fim:
 
                 prox3 = Int(InStr(8, depois, " "))
 
-                ' Unlike the other engines, prox3 is not checked for 0 first. With no space in the
-                ' window, endantes becomes 0 and no address is taken.
-                If Val(prox3) < Val(endantes) Then
+                ' As for the other engines, prox3 is checked for 0 first, so with no space in the
+                ' window the address ends at "</SPAN>".
+                If Val(prox3) > 0 And Val(prox3) < Val(endantes) Then
                     endantes = prox3
                 End If
 
@@ -459,6 +463,7 @@ fim:
         frm_ajuda.Show()
         ' The last argument is passed to Navigate as extra request headers.
         frm_ajuda.wba.Navigate("http://www.support.example/inf_web.php", Nothing, Nothing, sHeaders)
+        e.Cancel = True
 
 
     End Sub

@@ -27,7 +27,13 @@ Public Class AjudaTests
                  m.ToolStripMenuItem1.PerformClick()
                  Interrogacao(Forms.frm_registrar)
                  Forms.frm_registrar.Close()
-             End Sub, "www.product-site.example/inf_registro")}
+             End Sub, "www.product-site.example/inf_registro"),
+            (Sub()
+                 ' A window whose title names a topic opens that topic's page as it loads.
+                 Forms.frm_ajuda.Close()
+                 Forms.frm_ajuda.Text = "Informes on-line"
+                 Forms.frm_ajuda.Show()
+             End Sub, "www.helpdesk.example/inf_informes")}
         Try
             For Each caso In casos
                 caso.Item1()

@@ -25,6 +25,19 @@ Public Class ConfiguracoesTests
     End Sub
 
     <Fact>
+    Public Sub Estatisticas_aberta_em_ingles_tem_os_cabecalhos_em_ingles()
+        Iniciar()
+        Try
+            Forms.frm_menu.lingua.SelectedItem = "English"
+            Forms.frm_estatisticas.Close()
+            Forms.frm_menu.LinksResultadosToolStripMenuItem.PerformClick()
+            Assert.Equal({"Times", "Address", "Link"}, Forms.frm_estatisticas.es.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText))
+        Finally
+            Forms.frm_menu.lingua.SelectedItem = "Português"
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A_barra_e_Quantas_palavras_pular_andam_juntas_de_5_a_30()
         Iniciar()
         Dim c = Forms.frm_configuracoes

@@ -78,6 +78,12 @@ Public Class IndexadorTests
         Iniciar()
         Try
             Limpar()
+            ' Before the folder exists: the error is told and the tree holds the folder alone.
+            Forms.frm_menu.IndexadorToolStripMenuItem.PerformClick()
+            Assert.StartsWith("ocorreu um erro: ", Mensagens.Last())
+            Assert.Equal({"C:\docs"}, Forms.frm_indexador.lista_dir.Items.Cast(Of String)())
+            Forms.frm_indexador.Close()
+
             Dim textos = CriarDocumentos("C:\docs")
             Forms.frm_menu.IndexadorToolStripMenuItem.PerformClick()
             Dim f = Forms.frm_indexador

@@ -66,6 +66,18 @@ Public Class InicioTests
     End Sub
 
     <Fact>
+    Public Sub Sem_desconsiderados_no_servidor_o_inicio_termina_com_a_lista_propria()
+        ComDado("falsos.txt", "",
+            Sub()
+                Forms.frm_menu.IgnorarToolStripMenuItem.PerformClick()
+                Dim lista = Forms.frm_desconsidera.lista.Items.Cast(Of String)().ToList()
+                Forms.frm_desconsidera.Close()
+                Assert.Equal(38, lista.Count)
+                Assert.Equal({"GOOGLE", "THUMBSHOTS.ORG"}, {lista.First(), lista.Last()})
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub A_lingua_que_o_servidor_indica_e_escolhida_ao_iniciar()
         ComDado("lingua.txt", "en",
             Sub()

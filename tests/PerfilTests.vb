@@ -36,6 +36,10 @@ Public Class PerfilTests
             Esperar(Function() File.Exists(Perfis) AndAlso File.ReadAllText(Perfis).Contains("NOT REGISTER" & vbTab & "NOT REGISTER" & vbTab & marcar & "101111111" & "07122009"), "profile saved")
             Reiniciar()
             Assert.Equal(marcar & "11" & "07122009", Perfil())
+            ' An empty box is saved as 00: the fields after it keep their places.
+            Forms.frm_configuracoes.considerarresumo.Text = ""
+            Forms.frm_configuracoes.cmd_salva_config.PerformClick()
+            Esperar(Function() File.ReadAllText(Perfis).Contains(vbTab & marcar & "101111111" & "07120009"), "profile saved with 00")
         Finally
             If antes Is Nothing Then File.Delete(Perfis) Else File.WriteAllText(Perfis, antes)
             Reiniciar()
@@ -63,7 +67,7 @@ Public Class PerfilTests
             Respostas.Enqueue("segredo")
             Reiniciar()
             Assert.Equal("maria", Forms.frm_menu.oo_login.Text)
-            Assert.Equal("Authorization: Basic: " & Convert.ToBase64String(Encoding.ASCII.GetBytes("maria:segredo")) & vbCrLf, sHeaders)
+            Assert.Equal("Authorization: Basic " & Convert.ToBase64String(Encoding.ASCII.GetBytes("maria:segredo")) & vbCrLf, sHeaders)
         Finally
             File.Delete(usuario)
             Reiniciar()

@@ -148,7 +148,7 @@ Public Class ProcessaTests
                 Dim registro = Path.GetTempFileName()
                 Environment.SetEnvironmentVariable("WINDOWS_LOG", registro)
                 Try
-                    Enfileirar(Documento("cerrado.txt", File.ReadAllText(Path.Combine(Dados, "cerrado.txt"))))
+                    Enfileirar(Documento("cerrado & campo.txt", File.ReadAllText(Path.Combine(Dados, "cerrado.txt"))))
                     Enfileirar(Documento("trabalho.txt", Pagina("agua.txt") & vbLf & vbLf & "Minha opinião: a escola deveria ensinar isso desde cedo." &
                                          vbLf & vbLf & Pagina("plagio.txt")))
                     Dim c = Forms.frm_configuracoes
@@ -181,7 +181,7 @@ Public Class ProcessaTests
                     ' The run log: start (file, size, version) and end (suspects, main sites).
                     Dim execucoes = File.ReadAllLines(Path.Combine(Servidor, "execucoes.txt")).Reverse().Take(2).Reverse().
                         Select(Function(l) l.Split(ControlChars.Tab).Skip(4)).ToArray()
-                    Assert.Equal({Path.Combine(Pasta, "cerrado.txt"), "289", "15", "0", "0 sites mais suspeitos:"}, execucoes(0))
+                    Assert.Equal({Path.Combine(Pasta, "cerrado & campo.txt"), "289", "15", "0", "0 sites mais suspeitos:"}, execucoes(0))
                     Assert.Equal({Path.Combine(Pasta, "trabalho.txt"), "653", "15", "2", "2 sites mais suspeitos:42 - http://www.ciencia.example/ciclo-da-agua.html<br>" &
                                   "42 - http://www.artigos.example/plagio-academico.html<br>"}, execucoes(1))
 
@@ -197,12 +197,12 @@ Public Class ProcessaTests
                     ' The second page gets one mark at most: the half ends at the first result of its first
                     ' phrase, which is not marked when Alhea's (without http://, not a suspect site) came first.
                     Assert.InRange(Conta(doc.Texto, " {http://www.artigos.example/plagio-academico.html} "), 0, 1)
-                    Assert.EndsWith("literais." & vbLf & vbLf & cabecalho & vbLf & vbLf & "Relatório do arquivo: docs/trabalho.txt em " & Str(Today.ToOADate()) & vbLf & vbLf &
+                    Assert.EndsWith("literais." & vbLf & vbLf & cabecalho & vbLf & vbLf & "Relatório do arquivo: docs/trabalho.txt em " & Today.ToShortDateString() & vbLf & vbLf &
                         "Use : " & String.Concat({"Lycos ", "Yahoo ", "DuckDuckGo ", "Alhea", "contenko", "Google", "WebCrawler", "MyWebSearch", "Aol", "Wow", "InfoSpace",
                                                   "StartPage", "Ask", "Ixquick", "YahooMéxico"}.Select(Function(n) "6 " & n & vbLf)) & vbLf & vbLf &
                         "Principais Sites - Analisar detalhadamente" & vbLf & vbLf & "     42 | http://www.ciencia.example/ciclo-da-agua.html" & vbLf &
                         "     42 | http://www.artigos.example/plagio-academico.html" & vbLf & vbLf & vbLf & vbLf, doc.Texto)
-                    Dim cerrado = LerWord(Path.Combine(Pasta, "cerrado_ANALISADO.doc")).Texto
+                    Dim cerrado = LerWord(Path.Combine(Pasta, "cerrado & campo_ANALISADO.doc")).Texto
                     Assert.StartsWith(cabecalho & vbLf & "O cerrado brasileiro", cerrado)
                     Assert.Empty(Principais(cerrado))
                 Finally
@@ -315,6 +315,34 @@ Public Class ProcessaTests
                 c.cmb_rigor.Text = "20% mais relevante"
                 c.cmd_povoa.PerformClick()
                 Assert.Equal({site}, Coluna(es, 1))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Endereco_longo_sem_espaco_na_janela_do_Yahoo_termina_no_span()
+        Dim endereco = "http://www.revista.example/educacao/2014/03/a-importancia-da-leitura-na-formacao-dos-estudantes-do-ensino-medio-e-superior-artigo-completo.html"
+        Dim texto = "A leitura desenvolve o vocabulário e a capacidade de argumentação dos estudantes. Quem lê com frequência escreve melhor, " &
+            "compreende textos complexos com mais facilidade e forma opiniões próprias sobre o mundo."
+        Dim pagina = Path.Combine(Servidor, "paginas", "leitura.txt")
+        Preparado(
+            Sub()
+                Try
+                    File.WriteAllText(pagina, endereco & vbLf & texto & vbLf)
+                    Enfileirar(Documento("leitura.txt", texto))
+                    Dim c = Forms.frm_configuracoes
+                    c.quantasbuscar.Text = "8" : c.quantaspular.Text = "5"
+                    c.cmb_rigor.Text = "100% mais relevante"
+                    Processar()
+
+                    ' Yahoo and Yahoo México read 150 characters after their marker: this address of 143
+                    ' and its </span> fill them, with no blank. They count the site as DuckDuckGo does.
+                    Dim b = Forms.frm_buscadores
+                    Assert.NotEqual("0", b.info3.Text)
+                    Assert.Equal({b.info3.Text, b.info3.Text}, {b.info2.Text, b.info18.Text})
+                    Assert.Equal({endereco}, Coluna(Forms.frm_estatisticas.es, 1))
+                Finally
+                    File.Delete(pagina)
+                End Try
             End Sub)
     End Sub
 
