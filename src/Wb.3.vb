@@ -12,7 +12,7 @@ Partial Public Class wb
 
     Private Sub w_lycos_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles w_lycos.DocumentCompleted
         ' If Document or the element is missing, the failing statement is skipped and the box
-        ' keeps its previous text. acaba is still set at the end.
+        ' keeps its previous text.
         On Error Resume Next
         ' DocumentCompleted can fire several times for one page. acaba(1) lets only the first pass
         ' parse it: it is set before the wait below, whose DoEvents may raise the event again.
@@ -37,7 +37,6 @@ Partial Public Class wb
             separa_lycos()
             frm_buscadores.inf1.Refresh()
         End If
-        acaba(1) = True
     End Sub
 
     Sub separa_lycos()
@@ -142,7 +141,6 @@ fim:
             separa_bing()
             frm_buscadores.inf5.Refresh()
         End If
-        acaba(5) = True
     End Sub
 
     Sub separa_bing()
@@ -317,7 +315,6 @@ fim:
             separa_yahoo()
             frm_buscadores.inf2.Refresh()
         End If
-        acaba(2) = True
     End Sub
 
     Sub separa_yahoo()
@@ -400,7 +397,6 @@ fim:
             separa_entire()
             frm_buscadores.inf6.Refresh()
         End If
-        acaba(6) = True
     End Sub
 
 End Class

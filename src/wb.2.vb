@@ -51,15 +51,13 @@ Partial Public Class wb
             c_espera += 1
         Loop
         r_duck.Text = w_duck.Document.GetElementById("links").InnerHtml
-        ' Content of 300 characters or less is treated as having no results. acaba is still set
-        ' below.
+        ' Content of 300 characters or less is treated as having no results.
         If Len(r_duck.Text) > 300 Then
             frm_buscadores.inf3.Text = "Extraindo"
             frm_buscadores.inf3.Refresh()
             separa_duck()
             frm_buscadores.inf3.Refresh()
         End If
-        acaba(3) = True
 
     End Sub
 
@@ -145,7 +143,6 @@ L0:
             separa_alhea()
             frm_buscadores.inf4.Refresh()
         End If
-        acaba(4) = True
 
     End Sub
 

@@ -93,9 +93,6 @@ ll:
             separa_blekko()
             frm_buscadores.inf12.Refresh()
         End If
-        ' Set even when parsing was skipped or failed, because On Error Resume Next carries on to
-        ' this line.
-        acaba(12) = True
     End Sub
     Public Sub separa_blekko()
         On Error GoTo ll
@@ -155,8 +152,8 @@ ll:
             espera(1)
             n = n + 1
         End While
-        ' Only the element with id "c" is read. If it is missing, the error is skipped and
-        ' acaba(13) is still set.
+        ' Only the element with id "c" is read. If it is missing, the error is skipped; acaba(13)
+        ' is already set.
         r_wow.Text = w_wow.Document.GetElementById("c").InnerHtml
         If r_wow.TextLength > 200 Then
             frm_buscadores.inf13.Text = "Extraindo"
@@ -164,7 +161,6 @@ ll:
             separa_wow()
             frm_buscadores.inf13.Refresh()
         End If
-        acaba(13) = True
     End Sub
     Public Sub separa_wow()
         On Error GoTo ll
@@ -234,7 +230,6 @@ ll:
             separa_contenko()
             frm_buscadores.inf14.Refresh()
         End If
-        acaba(14) = True
     End Sub
     Public Sub separa_contenko()
         On Error GoTo ll
@@ -305,7 +300,6 @@ ll:
             separa_start()
             frm_buscadores.inf15.Refresh()
         End If
-        acaba(15) = True
     End Sub
 
 #End Region

@@ -101,7 +101,6 @@ fim:
                 separa_ask()
                 frm_buscadores.inf16.Refresh()
             End If
-            acaba(16) = True
         End If
     End Sub
 
@@ -176,7 +175,6 @@ fim:
                 separa_aol()
                 frm_buscadores.inf11.Refresh()
             End If
-            acaba(11) = True
         End If
     End Sub
 
@@ -248,7 +246,6 @@ fim:
                 separa_myweb()
                 frm_buscadores.inf10.Refresh()
             End If
-            acaba(10) = True
         End If
     End Sub
 
@@ -318,7 +315,6 @@ fim:
                 separa_web()
                 frm_buscadores.inf9.Refresh()
             End If
-            acaba(9) = True
         End If
     End Sub
 

@@ -20,8 +20,8 @@ Partial Public Class wb
     End Enum
 
     Private Sub w_google_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles w_google.DocumentCompleted
-        ' Any failing line, such as a missing "res" element, is skipped. acaba(7) is still set at
-        ' the end.
+        ' Any failing line, such as a missing "res" element, is skipped. acaba(7) is set before
+        ' the wait, so later DocumentCompleted events for this browser do nothing.
         On Error Resume Next
         If acaba(7) Then
             Exit Sub
@@ -47,9 +47,6 @@ Partial Public Class wb
             separa_google()
             frm_buscadores.inf7.Refresh()
         End If
-        ' acaba(7) is set before the wait above too, so later DocumentCompleted events for this
-        ' browser, raised in that wait's DoEvents or after, do nothing.
-        acaba(7) = True
     End Sub
 
     ''' <summary>
@@ -180,7 +177,6 @@ fim:
             frm_buscadores.inf8.Refresh()
 
         End If
-        acaba(8) = True
     End Sub
 
     Sub separa_googlea()
@@ -278,7 +274,6 @@ fim:
             frm_buscadores.inf17.Refresh()
 
         End If
-        acaba(17) = True
     End Sub
 
     Sub separa_ixquick()
@@ -374,7 +369,6 @@ fim:
             separa_yahoomx()
             frm_buscadores.inf18.Refresh()
         End If
-        acaba(18) = True
     End Sub
 
     Sub separa_yahoomx()
