@@ -63,27 +63,27 @@ Partial Public Class wb
 
     Public Sub separa_duck()
         On Error GoTo L0
-        Dim parte1 As String
-        Dim part As String
-        Dim parte3 As String
+        Dim trecho As String
+        Dim posini As String
+        Dim posfim As String
         Dim ultimo As String = "."
         Dim estudo As String
         estudo = r_duck.Text
         Do Until Len(estudo) <= 150
             enderecox = ""
-            part = InStr(1, UCase(estudo), " HREF=")
-            If part > 0 Then
-                ' part + 7 skips " HREF=" and the opening quote. Only the next 150 characters are
+            posini = InStr(1, UCase(estudo), " HREF=")
+            If posini > 0 Then
+                ' posini + 7 skips " HREF=" and the opening quote. Only the next 150 characters are
                 ' scanned for the address.
-                parte1 = Mid(estudo, part + 7, 150)
-                parte3 = Int(InStr(8, parte1, Chr(34)))
-                prox3 = Int(InStr(8, parte1, " ")) 'para colocar depois do endereco
-                If Val(prox3) > 0 And Val(prox3) < Val(parte3) Then parte3 = prox3
-                If parte3 > 5 Then enderecox = Strings.Left(parte1, parte3 - 1)
-                If parte3 = 0 And prox3 > 5 Then enderecox = Strings.Left(parte1, prox3 - 1)
+                trecho = Mid(estudo, posini + 7, 150)
+                posfim = InStr(8, trecho, Chr(34))
+                prox3 = InStr(8, trecho, " ") 'para colocar depois do endereco
+                If Val(prox3) > 0 And Val(prox3) < Val(posfim) Then posfim = prox3
+                If posfim > 5 Then enderecox = Strings.Left(trecho, posfim - 1)
+                If posfim = 0 And prox3 > 5 Then enderecox = Strings.Left(trecho, prox3 - 1)
                 ' Jumps 50 characters past this HREF, so no other HREF inside that span is
                 ' examined.
-                estudo = Mid(estudo, part + 50, 99999)
+                estudo = Mid(estudo, posini + 50, 99999)
             Else
                 ' With no HREF left, 499 characters are dropped, and the loop ends once 150 or
                 ' fewer remain.
@@ -148,24 +148,24 @@ L0:
 
     Public Sub separa_alhea()
         On Error GoTo L0
-        Dim parte1 As String
-        Dim part As String
-        Dim parte3 As String
+        Dim trecho As String
+        Dim posini As String
+        Dim posfim As String
         Dim ultimo As String = "."
         Dim estudo As String
         estudo = r_alhea.Text
         Do Until Len(estudo) <= 50
             enderecox = ""
-            part = InStr(1, UCase(estudo), ">WWW")
-            If part > 0 Then
-                ' part + 1 skips the ">" so the address starts at "www".
-                parte1 = Mid(estudo, part + 1, 255)
-                parte3 = Int(InStr(8, UCase(parte1), "</A"))
-                prox3 = Int(InStr(8, parte1, " ")) 'para colocar depois do endereco
-                If Val(prox3) > 0 And Val(prox3) < Val(parte3) Then parte3 = prox3
-                If parte3 > 5 Then enderecox = Strings.Left(parte1, parte3 - 1)
-                If parte3 = 0 And prox3 > 5 Then enderecox = Strings.Left(parte1, prox3 - 1)
-                estudo = Mid(estudo, part + 30, 99999)
+            posini = InStr(1, UCase(estudo), ">WWW")
+            If posini > 0 Then
+                ' posini + 1 skips the ">" so the address starts at "www".
+                trecho = Mid(estudo, posini + 1, 255)
+                posfim = InStr(8, UCase(trecho), "</A")
+                prox3 = InStr(8, trecho, " ") 'para colocar depois do endereco
+                If Val(prox3) > 0 And Val(prox3) < Val(posfim) Then posfim = prox3
+                If posfim > 5 Then enderecox = Strings.Left(trecho, posfim - 1)
+                If posfim = 0 And prox3 > 5 Then enderecox = Strings.Left(trecho, prox3 - 1)
+                estudo = Mid(estudo, posini + 30, 99999)
             Else
                 estudo = Mid(estudo, 500, 99999)
             End If

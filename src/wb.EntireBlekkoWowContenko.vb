@@ -9,31 +9,31 @@ Partial Public Class wb
     ''' </summary>
     Public Sub separa_entire()
         On Error GoTo ll
-        Dim n, n2, n3, aa, anterior As String
+        Dim texto, posini, posfim, trecho, anterior As String
         Dim i As Integer
         ' Starting at "." means the first real address can never equal the previous one.
         anterior = "."
-        n = r_entire.Text
+        texto = r_entire.Text
         ' Each pass cuts text from the front, so the loop always ends once 50 characters or fewer
         ' remain.
-        While Len(n) > 50
+        While Len(texto) > 50
             enderecox = ""
-            n2 = InStr(1, UCase(n), " HREF=")
-            If n2 > 0 Then
-                ' The offset 7 skips " HREF=" (6 characters) and the opening quote. If n2 is 10,
+            posini = InStr(1, UCase(texto), " HREF=")
+            If posini > 0 Then
+                ' The offset 7 skips " HREF=" (6 characters) and the opening quote. If posini is 10,
                 ' the address begins at character 17.
-                aa = Mid(n, n2 + 7, 300)
-                n3 = Int(InStr(8, aa, " "))
-                prox3 = Int(InStr(8, aa, Chr(34)))
-                If Val(prox3) > 0 And Val(prox3) < Val(n3) Then n3 = prox3
-                If n3 > 5 Then enderecox = Strings.Left(aa, n3 - 1)
-                If n3 = 0 And prox3 > 5 Then enderecox = Strings.Left(aa, prox3 - 1)
+                trecho = Mid(texto, posini + 7, 300)
+                posfim = InStr(8, trecho, " ")
+                prox3 = InStr(8, trecho, Chr(34))
+                If Val(prox3) > 0 And Val(prox3) < Val(posfim) Then posfim = prox3
+                If posfim > 5 Then enderecox = Strings.Left(trecho, posfim - 1)
+                If posfim = 0 And prox3 > 5 Then enderecox = Strings.Left(trecho, prox3 - 1)
                 ' Jumping 30 characters past the match keeps the same HREF from being found again
                 ' on the next pass.
-                n = Mid(n, n2 + 30, 99999)
+                texto = Mid(texto, posini + 30, 99999)
             Else
                 ' With no link left, 499 characters are dropped per pass until the loop ends.
-                n = Mid(n, 500, 99999)
+                texto = Mid(texto, 500, 99999)
             End If
 
             ' Links back to the engine's own site are discarded.
@@ -96,25 +96,24 @@ ll:
     End Sub
     Public Sub separa_blekko()
         On Error GoTo ll
-        Dim n, n2, n3, aa As String
+        Dim texto, posini, posfim, trecho As String
         Dim anterior As String
         Dim i As Integer
         anterior = "."
-        n = r_blekko.Text
-        While Len(n) > 50
+        texto = r_blekko.Text
+        While Len(texto) > 50
             enderecox = ""
-            n2 = InStr(1, UCase(n), " HREF=")
-            If n2 > 0 Then
-                aa = Mid(n, n2 + 7, 300)
-                n3 = Int(InStr(8, aa, " "))
-                n3 = Int(InStr(8, aa, Chr(34)))
-                If Val(prox3) > 0 Then prox3 = Int(InStr(8, aa, Chr(34) & ">"))
-                If Val(prox3) > 0 And Val(prox3) < Val(n3) Then n3 = prox3
-                If n3 > 5 Then enderecox = Strings.Left(aa, n3 - 1)
-                If n3 = 0 And prox3 > 5 Then enderecox = Strings.Left(aa, prox3 - 1)
-                n = Mid(n, n2 + 30, 99999)
+            posini = InStr(1, UCase(texto), " HREF=")
+            If posini > 0 Then
+                trecho = Mid(texto, posini + 7, 300)
+                posfim = InStr(8, trecho, Chr(34))
+                If Val(prox3) > 0 Then prox3 = InStr(8, trecho, Chr(34) & ">")
+                If Val(prox3) > 0 And Val(prox3) < Val(posfim) Then posfim = prox3
+                If posfim > 5 Then enderecox = Strings.Left(trecho, posfim - 1)
+                If posfim = 0 And prox3 > 5 Then enderecox = Strings.Left(trecho, prox3 - 1)
+                texto = Mid(texto, posini + 30, 99999)
             Else
-                n = Mid(n, 500, 99999)
+                texto = Mid(texto, 500, 99999)
             End If
 
             If InStr(UCase(enderecox), "BLEKKO") > 0 Then enderecox = ""
@@ -164,28 +163,28 @@ ll:
     End Sub
     Public Sub separa_wow()
         On Error GoTo ll
-        Dim n, n2, n3, aa As String
+        Dim texto, posini, posfim, trecho As String
         Dim anterior As String
         Dim i As Integer
         anterior = "."
-        n = r_wow.Text
-        While Len(n) > 50
+        texto = r_wow.Text
+        While Len(texto) > 50
             enderecox = ""
-            n2 = InStr(1, UCase(n), "ADURL=")
-            If n2 = 0 Then n2 = InStr(1, UCase(n), "F:DURL=")
-            If n2 > 0 Then
+            posini = InStr(1, UCase(texto), "ADURL=")
+            If posini = 0 Then posini = InStr(1, UCase(texto), "F:DURL=")
+            If posini > 0 Then
                 ' The offset 6 is the length of "ADURL=".
-                aa = Mid(n, n2 + 6, 300)
-                n3 = Int(InStr(8, UCase(aa), "/SPAN"))
-                prox3 = Int(InStr(8, aa, " "))
-                If Val(prox3) > 0 AndAlso Val(prox3) < Val(n3) Then n3 = prox3
-                ' The address ends at "/SPAN". Taking n3 - 2 also drops the "<" before it, so
+                trecho = Mid(texto, posini + 6, 300)
+                posfim = InStr(8, UCase(trecho), "/SPAN")
+                prox3 = InStr(8, trecho, " ")
+                If Val(prox3) > 0 AndAlso Val(prox3) < Val(posfim) Then posfim = prox3
+                ' The address ends at "/SPAN". Taking posfim - 2 also drops the "<" before it, so
                 ' "site.com</span" gives "site.com".
-                If n3 > 5 Then enderecox = Strings.Left(aa, n3 - 2)
-                If n3 = 0 And prox3 > 5 Then enderecox = Strings.Left(aa, prox3 - 1)
-                n = Mid(n, n2 + 30, 99999)
+                If posfim > 5 Then enderecox = Strings.Left(trecho, posfim - 2)
+                If posfim = 0 And prox3 > 5 Then enderecox = Strings.Left(trecho, prox3 - 1)
+                texto = Mid(texto, posini + 30, 99999)
             Else
-                n = Mid(n, 500, 99999)
+                texto = Mid(texto, 500, 99999)
             End If
 
             If InStr(UCase(enderecox), ".WOW") > 0 Then enderecox = ""
@@ -233,27 +232,27 @@ ll:
     End Sub
     Public Sub separa_contenko()
         On Error GoTo ll
-        Dim n, n2, n3, aa As String
+        Dim texto, posini, posfim, trecho As String
         Dim anterior As String
         Dim i As Integer
         anterior = "."
-        n = r_contenko.Text
-        While Len(n) > 50
+        texto = r_contenko.Text
+        While Len(texto) > 50
             enderecox = ""
-            n2 = InStr(1, UCase(n), "HTTP%3A%2F%2F")
-            If n2 = 0 Then n2 = InStr(1, UCase(n), "HTTP://")
-            If n2 > 0 Then
-                aa = Mid(n, n2 + 7, 150)
-                n3 = Int(InStr(8, UCase(aa), ";"))
-                prox3 = Int(InStr(8, aa, "</a>"))
-                If Val(prox3) > 0 AndAlso Val(prox3) < Val(n3) Then n3 = prox3
-                If n3 > 5 Then enderecox = Strings.Left(aa, n3 - 1)
-                If n3 = 0 And prox3 > 5 Then enderecox = Strings.Left(aa, prox3 - 1)
+            posini = InStr(1, UCase(texto), "HTTP%3A%2F%2F")
+            If posini = 0 Then posini = InStr(1, UCase(texto), "HTTP://")
+            If posini > 0 Then
+                trecho = Mid(texto, posini + 7, 150)
+                posfim = InStr(8, UCase(trecho), ";")
+                prox3 = InStr(8, trecho, "</a>")
+                If Val(prox3) > 0 AndAlso Val(prox3) < Val(posfim) Then posfim = prox3
+                If posfim > 5 Then enderecox = Strings.Left(trecho, posfim - 1)
+                If posfim = 0 And prox3 > 5 Then enderecox = Strings.Left(trecho, prox3 - 1)
                 ' Advances 100 characters past the match, more than the 30 used by the other
                 ' engines.
-                n = Mid(n, n2 + 100, 99999)
+                texto = Mid(texto, posini + 100, 99999)
             Else
-                n = Mid(n, 500, 99999)
+                texto = Mid(texto, 500, 99999)
             End If
             ' Encoded slashes become backslashes before the length and dot checks below.
             enderecox = Replace(enderecox, "%2F", "\")

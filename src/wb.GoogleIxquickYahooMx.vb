@@ -6,13 +6,13 @@ Partial Public Class wb
     ''' <summary>
     ''' These values are the OLECMDID and OLECMDEXECOPT codes passed to ExecWB.
     ''' </summary>
-    Private Enum Exec As Integer
+    Friend Enum Exec As Integer
         OLECMDID_OPTICAL_ZOOM = 63
         OLECMDID_SELECTALL = 17
         OLECMDID_COPY = 12
         OLECMDID_CLEARSELECTION = 18
     End Enum
-    Private Enum ExecOpt As Integer
+    Friend Enum ExecOpt As Integer
         OLECMDEXECOPT_DODEFAULT = 0
         OLECMDEXECOPT_PROMPTUSER = 1
         OLECMDEXECOPT_DONTPROMPTUSER = 2
@@ -73,8 +73,8 @@ Partial Public Class wb
                 ' endantes holds a String, so its comparisons go through Val or implicit numeric
                 ' conversion. Both terminator searches start at character 8, so the address always
                 ' has at least 7 characters.
-                endantes = Int(InStr(8, depois, "&amp"))
-                prox3 = Int(InStr(8, depois, " "))
+                endantes = InStr(8, depois, "&amp")
+                prox3 = InStr(8, depois, " ")
                 If Val(prox3) > 0 Then
                     If Val(prox3) < Val(endantes) Then
                         endantes = prox3
@@ -196,8 +196,8 @@ fim:
                 depois = Mid(r, y + 7, 300)
                 ' In this engine the address ends at a closing double quote instead of "&amp", and
                 ' it begins right after the opening quote of HREF=.
-                endantes = Int(InStr(8, depois, """"))
-                prox3 = Int(InStr(8, depois, " "))
+                endantes = InStr(8, depois, """")
+                prox3 = InStr(8, depois, " ")
                 If Val(prox3) > 0 Then
                     If Val(prox3) < Val(endantes) Then
                         endantes = prox3
@@ -291,8 +291,8 @@ fim:
             y = InStr(1, UCase(r), " HREF=")
             If y > 0 Then ' # 0 encontou algum href
                 depois = Mid(r, y + 7, 300)
-                endantes = Int(InStr(8, depois, """"))
-                prox3 = Int(InStr(8, depois, " "))
+                endantes = InStr(8, depois, """")
+                prox3 = InStr(8, depois, " ")
                 If Val(prox3) > 0 Then
                     If Val(prox3) < Val(endantes) Then
                         endantes = prox3
@@ -391,9 +391,9 @@ fim:
 
             If y > 0 Then
                 depois = Mid(r, y + 7, 150)
-                endantes = Int(InStr(8, UCase(depois), "</SPAN>"))
+                endantes = InStr(8, UCase(depois), "</SPAN>")
 
-                prox3 = Int(InStr(8, depois, " "))
+                prox3 = InStr(8, depois, " ")
 
                 ' As for the other engines, prox3 is checked for 0 first, so with no space in the
                 ' window the address ends at "</SPAN>".

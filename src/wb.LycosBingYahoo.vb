@@ -58,8 +58,8 @@ Partial Public Class wb
                 txtdepois = Mid(limpatxt, posini + 11, 150)
                 ' InStr starts at 8 so the first seven characters of the address cannot end it. It
                 ' returns 0 when nothing is found.
-                antes = Int(InStr(8, txtdepois, """"))
-                prox3 = Int(InStr(8, UCase(txtdepois), "/SPAN"))
+                antes = InStr(8, txtdepois, """")
+                prox3 = InStr(8, UCase(txtdepois), "/SPAN")
                 ' antes and posini are Strings. Val makes this a numeric comparison, because as
                 ' text "10" sorts before "9".
                 If Val(prox3) > 0 And Val(prox3) < Val(antes) Then
@@ -157,8 +157,8 @@ fim:
             posini = InStr(1, UCase(limpatxt), "<CITE>")
             If posini > 0 Then
                 txtdepois = Mid(limpatxt, posini + 6, 150)
-                antes = Int(InStr(8, UCase(txtdepois), "</CITE>"))
-                prox3 = Int(InStr(8, txtdepois, " "))
+                antes = InStr(8, UCase(txtdepois), "</CITE>")
+                prox3 = InStr(8, txtdepois, " ")
                 If Val(prox3) > 0 And Val(prox3) < Val(antes) Then
                     antes = prox3
                 End If
@@ -330,8 +330,8 @@ fim:
             If posini > 0 Then
                 ' An offset of 7 skips "WR-BW" plus two characters.
                 txtdepois = Mid(limpatxt, posini + 7, 150)
-                antes = Int(InStr(8, UCase(txtdepois), "</SPAN>"))
-                prox3 = Int(InStr(8, txtdepois, " "))
+                antes = InStr(8, UCase(txtdepois), "</SPAN>")
+                prox3 = InStr(8, txtdepois, " ")
                 If Val(prox3) > 0 And Val(prox3) < Val(antes) Then
                     antes = prox3
                 End If

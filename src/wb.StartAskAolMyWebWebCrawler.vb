@@ -11,8 +11,8 @@ Partial Public Class wb
         ' matches already recorded.
         On Error GoTo fim
 
-        Dim begin_url As String, box As String, fim_url As String, primeiro As String, temp As String
-        primeiro = "."
+        Dim begin_url As String, box As String, fim_url As String, anterior As String, temp As String
+        anterior = "."
         temp = r_start.Text
         While (Len(temp) > 50)
             enderecox = ""
@@ -21,8 +21,8 @@ Partial Public Class wb
                 box = Mid(temp, begin_url + 6, 300)
                 ' Searching from position 8 ignores a terminator in the first seven characters, so
                 ' any match yields an address of at least seven characters.
-                fim_url = Int(InStr(8, box, "')", CompareMethod.Binary))
-                prox3 = Int(InStr(8, box, "%3F", CompareMethod.Binary))
+                fim_url = InStr(8, box, "')", CompareMethod.Binary)
+                prox3 = InStr(8, box, "%3F", CompareMethod.Binary)
                 ' Whichever comes first, the terminator or an encoded question mark, ends the
                 ' address, so a query string is cut off. When no terminator exists fim_url stays 0
                 ' here and the next check handles it.
@@ -42,10 +42,10 @@ Partial Public Class wb
             If Len(enderecox) > 15 Then
                 analisaenderecox()
                 ' Only the previous accepted address is compared, so repeats in a row are skipped
-                ' while the same address further down is recorded again. primeiro starts as ".",
+                ' while the same address further down is recorded again. anterior starts as ".",
                 ' which no address longer than 15 characters can equal.
-                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> primeiro Then
-                    primeiro = enderecox
+                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> anterior Then
+                    anterior = enderecox
                     ' Index 15 ties this engine together across acaba, achou and the inf15/info15
                     ' labels. Each parser keeps its own index the same way.
                     achou(15) = True
@@ -112,8 +112,8 @@ fim:
     Public Sub separa_ask()
         On Error GoTo fim
 
-        Dim begin_url As String, box As String, fim_url As String, primeiro As String, temp As String
-        primeiro = "."
+        Dim begin_url As String, box As String, fim_url As String, anterior As String, temp As String
+        anterior = "."
         temp = r_ask.Text
         While (Len(temp) > 50)
             enderecox = ""
@@ -122,8 +122,8 @@ fim:
             begin_url = InStr(1, UCase(temp), " HREF=", CompareMethod.Binary)
             If (begin_url > 0) Then
                 box = Mid(temp, begin_url + 7, 300)
-                fim_url = Int(InStr(8, box, """ target", CompareMethod.Binary))
-                prox3 = Int(InStr(8, box, "%3F", CompareMethod.Binary))
+                fim_url = InStr(8, box, """ target", CompareMethod.Binary)
+                prox3 = InStr(8, box, "%3F", CompareMethod.Binary)
                 If (Val(prox3) > 0) AndAlso (Val(prox3) < Val(fim_url)) Then fim_url = prox3
                 If fim_url > 5 Then enderecox = Strings.Left(box, fim_url - 1)
                 If (fim_url = 0) And prox3 > 5 Then enderecox = Strings.Left(box, prox3 - 1)
@@ -134,8 +134,8 @@ fim:
             If InStr(UCase(enderecox), ".ASK", CompareMethod.Binary) > 0 Then enderecox = ""
             If Len(enderecox) > 15 Then
                 analisaenderecox()
-                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> primeiro Then
-                    primeiro = enderecox
+                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> anterior Then
+                    anterior = enderecox
                     achou(16) = True
                     insere(Str(CDbl(frm_processa.positi.Text)), Str(Val(frm_processa.positi.Text) + Len(frm_processa.frase.Text)), "Ask", frm_processa.frase.Text, enderecox)
                     Dim i As Integer
@@ -181,18 +181,18 @@ fim:
     Public Sub separa_aol()
         On Error GoTo fim
 
-        Dim begin_url As String, box As String, fim_url As String, primeiro As String, temp As String
-        primeiro = "."
+        Dim begin_url As String, box As String, fim_url As String, anterior As String, temp As String
+        anterior = "."
         temp = r_aol.Text
         While (Len(temp) > 50)
             enderecox = ""
             begin_url = InStr(1, temp, "f:durl"">", CompareMethod.Binary)
             If (begin_url > 0) Then
                 box = Mid(temp, begin_url + 8, 300)
-                fim_url = Int(InStr(8, box, "</SPAN>", CompareMethod.Binary))
+                fim_url = InStr(8, box, "</SPAN>", CompareMethod.Binary)
                 ' A space before "</SPAN>" ends the address here instead of an encoded question
                 ' mark.
-                prox3 = Int(InStr(8, box, " ", CompareMethod.Binary))
+                prox3 = InStr(8, box, " ", CompareMethod.Binary)
                 If (Val(prox3) > 0) AndAlso (Val(prox3) < Val(fim_url)) Then fim_url = prox3
                 If fim_url > 5 Then enderecox = Strings.Left(box, fim_url - 1)
                 If (fim_url = 0) And prox3 > 5 Then enderecox = Strings.Left(box, prox3 - 1)
@@ -203,8 +203,8 @@ fim:
             If InStr(UCase(enderecox), ".AOL", CompareMethod.Binary) > 0 Then enderecox = ""
             If Len(enderecox) > 15 Then
                 analisaenderecox()
-                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> primeiro Then
-                    primeiro = enderecox
+                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> anterior Then
+                    anterior = enderecox
                     achou(11) = True
                     insere(Str(CDbl(frm_processa.positi.Text)), Str(Val(frm_processa.positi.Text) + Len(frm_processa.frase.Text)), "Aol", frm_processa.frase.Text, enderecox)
                     Dim i As Integer
@@ -253,8 +253,8 @@ fim:
     Public Sub separa_myweb()
         On Error GoTo fim
 
-        Dim begin_url As String, box As String, fim_url As String, primeiro As String, temp As String
-        primeiro = "."
+        Dim begin_url As String, box As String, fim_url As String, anterior As String, temp As String
+        anterior = "."
         temp = r_myweb.Text
         While (Len(temp) > 50)
             enderecox = ""
@@ -262,8 +262,8 @@ fim:
             If (begin_url > 0) Then
                 box = Mid(temp, begin_url + 15, 300)
                 ' Unlike the AOL parser, the terminator is matched case-insensitively here.
-                fim_url = Int(InStr(8, UCase(box), "</SPAN>", CompareMethod.Binary))
-                prox3 = Int(InStr(8, box, " ", CompareMethod.Binary))
+                fim_url = InStr(8, UCase(box), "</SPAN>", CompareMethod.Binary)
+                prox3 = InStr(8, box, " ", CompareMethod.Binary)
                 If (Val(prox3) > 0) AndAlso (Val(prox3) < Val(fim_url)) Then fim_url = prox3
                 If fim_url > 5 Then enderecox = Strings.Left(box, fim_url - 1)
                 If (fim_url = 0) And prox3 > 5 Then enderecox = Strings.Left(box, prox3 - 1)
@@ -274,8 +274,8 @@ fim:
             If InStr(UCase(enderecox), ".MYWEB", CompareMethod.Binary) > 0 Then enderecox = ""
             If Len(enderecox) > 15 Then
                 analisaenderecox()
-                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> primeiro Then
-                    primeiro = enderecox
+                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> anterior Then
+                    anterior = enderecox
                     achou(10) = True
                     insere(Str(CDbl(frm_processa.positi.Text)), Str(Val(frm_processa.positi.Text) + Len(frm_processa.frase.Text)), "MyWebSearch", frm_processa.frase.Text, enderecox)
                     Dim i As Integer
@@ -322,16 +322,16 @@ fim:
     Public Sub separa_web()
         On Error GoTo fim
 
-        Dim begin_url As String, box As String, fim_url As String, primeiro As String, temp As String
-        primeiro = "."
+        Dim begin_url As String, box As String, fim_url As String, anterior As String, temp As String
+        anterior = "."
         temp = r_web.Text
         While (Len(temp) > 50)
             enderecox = ""
             begin_url = InStr(1, UCase(temp), "DISPLAYURL>", CompareMethod.Binary)
             If (begin_url > 0) Then
                 box = Mid(temp, begin_url + 11, 300)
-                fim_url = Int(InStr(8, box, "</DIV>", CompareMethod.Binary))
-                prox3 = Int(InStr(8, box, " ", CompareMethod.Binary))
+                fim_url = InStr(8, box, "</DIV>", CompareMethod.Binary)
+                prox3 = InStr(8, box, " ", CompareMethod.Binary)
                 If (Val(prox3) > 0) AndAlso (Val(prox3) < Val(fim_url)) Then fim_url = prox3
                 If fim_url > 5 Then enderecox = Strings.Left(box, fim_url - 1)
                 If (fim_url = 0) And prox3 > 5 Then enderecox = Strings.Left(box, prox3 - 1)
@@ -342,8 +342,8 @@ fim:
             If InStr(UCase(enderecox), ".WEBCRA", CompareMethod.Binary) > 0 Then enderecox = ""
             If Len(enderecox) > 15 Then
                 analisaenderecox()
-                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> primeiro Then
-                    primeiro = enderecox
+                If InStr(1, enderecox, ".", CompareMethod.Binary) > 0 And InStr(1, enderecox, ".", CompareMethod.Binary) < 26 And enderecox <> anterior Then
+                    anterior = enderecox
                     achou(9) = True
                     insere(Str(CDbl(frm_processa.positi.Text)), Str(Val(frm_processa.positi.Text) + Len(frm_processa.frase.Text)), "WebCrawler", frm_processa.frase.Text, enderecox)
                     Dim i As Integer
