@@ -6,7 +6,7 @@ Module Module1
     Public prox, prox3, capa, resumo As String
     Public prox2, parar, enters As String
     Public oracaopt, oracao3, oracao As String
-    Public ogo, oggo As String
+    Public dominio_google, pais_google As String
     Public oracao2sa, oracao2, oracaob As String
     Public acabar As String
     ''' <summary>

@@ -13,10 +13,9 @@ Partial Public Class frm_processa
         Dim total As Integer
         Dim indice As Object
         Dim temp As String
-        Dim word As Object
+        Dim jaincluido As Object
         Dim j As Integer
         Dim k As Object
-        Dim intervalo As Object
         Dim antes As String
         Dim mi As Integer
         Dim campoanterior As Object
@@ -62,8 +61,6 @@ Partial Public Class frm_processa
         objword.Documents.Open(file)
         objword.Application.Visible = True
         Dim w As Object
-
-        w = objword.Selection
 
         ' An unlisted language leaves the header with only the registration part.
         If linguas = "English" Then cabecalho = "Plagiarism Combat - "
@@ -130,16 +127,16 @@ Partial Public Class frm_processa
             positi.Refresh()
 
 
-            word = False
+            jaincluido = False
             ' Two links count as the same source when their first 22 characters match.
             For j = 0 To 79 Step 1
-                If Strings.Left(e_lin(indice), 22) = Strings.Left(foram(j), 22) Then word = True
+                If Strings.Left(e_lin(indice), 22) = Strings.Left(foram(j), 22) Then jaincluido = True
             Next
 
             campoanterior = 0
             posicao = 0
             antes = ""
-            If word = False Then
+            If jaincluido = False Then
                 referencias = ""
                 ' Only links that appear in column 1 of the statistics grid are marked and listed.
                 For k = 0 To frm_estatisticas.es.Rows.Count - 1 Step 1
@@ -192,8 +189,7 @@ Partial Public Class frm_processa
                 ' inserted.
                 If referencias <> "" And campoanterior > 0 And posicao > 0 Then
 
-                    intervalo = objword.activedocument.Range((posicao + 1), (posicao + 1)).InsertAfter(referencias)
-                    intervalo = objword.activedocument.Range(posicao - 3, (posicao + Len(referencias) + 19))
+                    objword.activedocument.Range((posicao + 1), (posicao + 1)).InsertAfter(referencias)
                     w = objword.Selection
                     w.Find.Text = referencias
 

@@ -32,9 +32,9 @@ Partial Public Class frm_processa
         ' are "AA"; without that entry the loop runs past the array.
         Do While dadoini(cont_vet).Substring(0, 2) <> "AA"
             vet = dadoini(cont_vet).Substring(0, 2)
-            ' Characters 0-1 select the dalo text, and characters 2-8 hold an offset. For example,
+            ' Characters 0-1 select the textos_dados text, and characters 2-8 hold an offset. For example,
             ' start "0000120" and end "0000500" take 500-120-2 = 378 characters from offset 120.
-            li = dalo(CInt(Val(vet))).Substring(CInt(Val(dadoini(cont_vet).Substring(2, 7))), CInt(Val(dadofim(cont_vet).Substring(2, 7)) - Val(dadoini(cont_vet).Substring(2, 7)) - 2))
+            li = textos_dados(CInt(Val(vet))).Substring(CInt(Val(dadoini(cont_vet).Substring(2, 7))), CInt(Val(dadofim(cont_vet).Substring(2, 7)) - Val(dadoini(cont_vet).Substring(2, 7)) - 2))
             encontrol = li.IndexOf(afrase)
             If encontrol >= 0 Then
                 enderecox = dadodoc(cont_vet)

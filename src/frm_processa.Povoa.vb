@@ -5,7 +5,7 @@ Partial Public Class frm_processa
 
         frm_estatisticas.es.RowCount = 1
         Dim qt_total As Integer
-        Dim oracao As String = ""
+        Dim lista_sites As String = ""
         fazconta = 0
         qt_total = 0
         ' The minimum count for a site to be listed is forced to at least 2.
@@ -65,7 +65,7 @@ Partial Public Class frm_processa
                 ' Only indices below 15 go into the report text, and fazconta counts exactly those
                 ' entries.
                 If i < 15 Then
-                    oracao = oracao & Format(vezes(i), "") & " - " & matri(i) & "<br>"
+                    lista_sites = lista_sites & Format(vezes(i), "") & " - " & matri(i) & "<br>"
                     fazconta = fazconta + 1
                 End If
 
@@ -111,27 +111,27 @@ Partial Public Class frm_processa
                 frm_estatisticas.es.Rows.RemoveAt(a)
             Next
         End If
-        Dim valento As Integer = 0
+        Dim qt_suspeitos As Integer = 0
         If IsNumeric(frm_estatisticas.es.Rows.Count) Then
-            valento = Val(frm_estatisticas.es.Rows.Count)
+            qt_suspeitos = frm_estatisticas.es.Rows.Count
         End If
         If linguas = "English" Then
-            frm_estatisticas.es.Text = "Suspects Sites " & Format(valento, "")
+            frm_estatisticas.es.Text = "Suspects Sites " & Format(qt_suspeitos, "")
         End If
         If linguas = "Español" Then
-            frm_estatisticas.es.Text = "Sitios Suspects " & Format(valento, "")
+            frm_estatisticas.es.Text = "Sitios Suspects " & Format(qt_suspeitos, "")
         End If
         If linguas = "Português" Then
-            frm_estatisticas.es.Text = "Sites Suspeitos " & Format(valento, "")
+            frm_estatisticas.es.Text = "Sites Suspeitos " & Format(qt_suspeitos, "")
         End If
         If linguas = "Deutsch" Then
-            frm_estatisticas.es.Text = "Verdächtige Seiten " & Format(valento, "")
+            frm_estatisticas.es.Text = "Verdächtige Seiten " & Format(qt_suspeitos, "")
         End If
         If linguas = "Italiano" Then
-            frm_estatisticas.es.Text = "Siti Suspects " & Format(valento, "")
+            frm_estatisticas.es.Text = "Siti Suspects " & Format(qt_suspeitos, "")
         End If
         If linguas = "Français" Then
-            frm_estatisticas.es.Text = "Suspects Sites " & Format(valento, "")
+            frm_estatisticas.es.Text = "Suspects Sites " & Format(qt_suspeitos, "")
         End If
 
 
@@ -139,8 +139,8 @@ Partial Public Class frm_processa
 
 
         dd_web = dd_web & "cd_execucao=" & Format(cd_execucao_banco, "") & "&"
-        dd_web = dd_web & "vl_suspeitos=" & Format(valento, "") & "&"
-        dd_web = dd_web & "ds_resultado=" & Uri.EscapeDataString(Format(fazconta, "") & " sites mais suspeitos:" & oracao)
+        dd_web = dd_web & "vl_suspeitos=" & Format(qt_suspeitos, "") & "&"
+        dd_web = dd_web & "ds_resultado=" & Uri.EscapeDataString(Format(fazconta, "") & " sites mais suspeitos:" & lista_sites)
         ' The request is cut to 4060 characters, so a long list can end in the middle of an entry.
         dd_web = Strings.Left(dd_web, 4060)
         frm_menu.w_banco.Navigate(dd_web, Nothing, Nothing, sHeaders)

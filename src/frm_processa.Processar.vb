@@ -293,12 +293,12 @@ Partial Public Class frm_processa
             FileOpen(1, "C:\docs\indices\indice.dat", OpenMode.Input)
             Do While EOF(1) = False
 
-                Input(1, dala(i1))
+                Input(1, linhas_indice(i1))
 
                 If i1 > 0 Then
-                    dadoini(i1) = dala(i1).Substring(1, 9)
-                    dadofim(i1) = dala(i1).Substring(11, 9)
-                    dadodoc(i1) = dala(i1).Substring(21, dala(i1).Length - 22)
+                    dadoini(i1) = linhas_indice(i1).Substring(1, 9)
+                    dadofim(i1) = linhas_indice(i1).Substring(11, 9)
+                    dadodoc(i1) = linhas_indice(i1).Substring(21, linhas_indice(i1).Length - 22)
                 End If
 
                 i1 = i1 + 1
@@ -319,7 +319,7 @@ Partial Public Class frm_processa
 
                     objword = CreateObject("Word.Application")
                     objword.Documents.Open("C:\docs\indices\dados" & Format(i1, "00") & ".dat", , True)
-                    dalo(i1) = objword.activedocument.Content.Text
+                    textos_dados(i1) = objword.activedocument.Content.Text
                     objword.Quit()
                     dalos = i1
 
@@ -429,7 +429,7 @@ Partial Public Class frm_processa
                 If torrem > 0 Then previsto.Text = previsto.Text + Format(torrem, "") + " m "
                 previsto.Text = previsto.Text + Format(torres, "") + " s."
             End If
-            Me.Text = Format(CDbl(100 * posi / (Len(frm_texto.rtf.Text) + 1)), "0") + "% "
+            Me.Text = Format(100 * posi / (Len(frm_texto.rtf.Text) + 1), "0") + "% "
             ' positi keeps the phrase start after posi moves on. The highlight and the speed
             ' figures both use it.
             positi.Text = posi
@@ -559,28 +559,28 @@ saiu:
                 ' result is always from 1 to 11.
                 qualgoogle = Int((Rnd(1) * 11) + 1)
                 ' Fallback domain for any value not matched below.
-                ogo = "com.br"
+                dominio_google = "com.br"
 
-                If qualgoogle = 1 Then ogo = "com.br" : oggo = "Brasil"
-                If qualgoogle = 2 Then ogo = "co.il" : oggo = "Israel"
-                If qualgoogle = 3 Then ogo = "co.ve" : oggo = "Venezuela"
-                If qualgoogle = 4 Then ogo = "co.za" : oggo = "Africa do sul"
-                If qualgoogle = 5 Then ogo = "co.kr" : oggo = "Korea do sul"
-                If qualgoogle = 6 Then ogo = "ca" : oggo = "Canada"
-                If qualgoogle = 7 Then ogo = "de" : oggo = "Alemanha"
-                If qualgoogle = 8 Then ogo = "nl" : oggo = "Holanda"
-                If qualgoogle = 9 Then ogo = "it.ao" : oggo = "Angola"
-                If qualgoogle = 10 Then ogo = "com.au" : oggo = "Australia"
-                If qualgoogle = 11 Then ogo = "co.nz" : oggo = "Nova zelandia"
+                If qualgoogle = 1 Then dominio_google = "com.br" : pais_google = "Brasil"
+                If qualgoogle = 2 Then dominio_google = "co.il" : pais_google = "Israel"
+                If qualgoogle = 3 Then dominio_google = "co.ve" : pais_google = "Venezuela"
+                If qualgoogle = 4 Then dominio_google = "co.za" : pais_google = "Africa do sul"
+                If qualgoogle = 5 Then dominio_google = "co.kr" : pais_google = "Korea do sul"
+                If qualgoogle = 6 Then dominio_google = "ca" : pais_google = "Canada"
+                If qualgoogle = 7 Then dominio_google = "de" : pais_google = "Alemanha"
+                If qualgoogle = 8 Then dominio_google = "nl" : pais_google = "Holanda"
+                If qualgoogle = 9 Then dominio_google = "it.ao" : pais_google = "Angola"
+                If qualgoogle = 10 Then dominio_google = "com.au" : pais_google = "Australia"
+                If qualgoogle = 11 Then dominio_google = "co.nz" : pais_google = "Nova zelandia"
 
-                frm_buscadores.ckgoogle.Text = "Gg " & oggo
+                frm_buscadores.ckgoogle.Text = "Gg " & pais_google
                 frm_buscadores.ckgoogle.ForeColor = Color.Blue
                 frm_buscadores.ckgoogle.Refresh()
                 frm_buscadores.inf7.Text = "Pesquisa"
                 acaba(7) = False
                 oracao2sa = Microsoft.VisualBasic.Left(oracao2, Len(oracao2) - 4)
                 oracao2sa = Microsoft.VisualBasic.Right(oracao2sa, Len(oracao2sa) - 3)
-                wb.w_google.Navigate(New Uri("http://www.google." + ogo & "/search?hl=pt-BR&source=hp&q=" + oracao2 & "&meta=&aq=f&aqi=g10&aql=&oq=&gs_rfai="), Nothing, Nothing, sHeaders)
+                wb.w_google.Navigate(New Uri("http://www.google." + dominio_google & "/search?hl=pt-BR&source=hp&q=" + oracao2 & "&meta=&aq=f&aqi=g10&aql=&oq=&gs_rfai="), Nothing, Nothing, sHeaders)
 
             End If
 
@@ -660,7 +660,7 @@ saiu:
                 busca_local(frase.Text)
             End If
 
-            kk2 = Val(DateAndTime.Timer)
+            kk2 = DateAndTime.Timer
 
             esperar(5)
 
@@ -688,7 +688,7 @@ saiu:
                 ' Timer counts seconds since midnight and restarts at zero, so Timer below kk2
                 ' means midnight has passed, and the wait ends instead of running on.
                 ' temporesposta is the limit in seconds.
-                If Val(DateAndTime.Timer) > kk2 + Val(frm_configuracoes.temporesposta.Text) Or Val(DateAndTime.Timer) < kk2 Then Exit Do
+                If DateAndTime.Timer > kk2 + Val(frm_configuracoes.temporesposta.Text) Or DateAndTime.Timer < kk2 Then Exit Do
 
                 conta2 = conta2 + 1 : If conta2 > 120 Then Exit Do
 
@@ -715,8 +715,6 @@ laco4:
                 End If
 
             Next
-
-            contar = 0
 
             If frm_estatisticas.es.Rows.Count <= 30 Then
 
@@ -753,7 +751,7 @@ laco4:
             If InStr(frm_configuracoes.cmb_parada.Text, "30") > 0 And frm_estatisticas.es.Rows.Count > 30 Then sli.Value = sli.Maximum
 
             contar = 0
-            If IsNumeric(frm_estatisticas.es.Rows.Count) Then contar = Val(frm_estatisticas.es.Rows.Count)
+            If IsNumeric(frm_estatisticas.es.Rows.Count) Then contar = frm_estatisticas.es.Rows.Count
 
             If linguas = "English" Then frm_estatisticas.Text = "Grand total of detected sites: " + Str(e_encontrou) + ".          " + "Possible sources of plagiarism: " + Format(contar, "")
             If linguas = "Español" Then frm_estatisticas.Text = "Total general de los sitios detectados: " + Str(e_encontrou) + ".          " + "Las posibles fuentes de plagio: " + Format(contar, "")

@@ -9,10 +9,10 @@ Partial Public Class frm_processa
     Dim dalos As Integer
 
     ''' <summary>
-    ''' Array bounds are upper indexes: dalo(100) holds 101 items, dala(99999) holds 100,000.
+    ''' Array bounds are upper indexes: textos_dados(100) holds 101 items, linhas_indice(99999) holds 100,000.
     ''' </summary>
-    Dim dalo(100) As String
-    Dim dala(99999) As String
+    Dim textos_dados(100) As String
+    Dim linhas_indice(99999) As String
     Dim dadoini(9999) As String
     Dim dadofim(9999) As String
     Dim dadodoc(9999) As String
@@ -37,41 +37,41 @@ Partial Public Class frm_processa
         ' stopping the rest.
         On Error Resume Next
 
-        wb.w_lycos.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_lycos.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_yahoo.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_yahoo.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_duck.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_duck.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_alhea.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_alhea.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_bing.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_bing.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_entire.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_entire.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_google.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_google.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_googlea.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_googlea.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_web.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_web.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_myweb.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_myweb.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_aol.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_aol.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_blekko.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_blekko.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_wow.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_wow.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_contenko.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_contenko.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_start.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_start.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_ask.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_ask.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_ixquick.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_ixquick.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
-        wb.w_yahoomx.ActiveXInstance.ExecWB(63, 2, 30, 0)
+        wb.w_yahoomx.ActiveXInstance.ExecWB(wb.Exec.OLECMDID_OPTICAL_ZOOM, wb.ExecOpt.OLECMDEXECOPT_DONTPROMPTUSER, 30, 0)
 
     End Sub
 End Class
