@@ -4,7 +4,6 @@
 Public Class frm_ajuda
 
     Private Sub wba_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles wba.DocumentCompleted
-        Dim teste As Integer = 1
     End Sub
 
     ''' <summary>

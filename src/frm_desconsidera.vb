@@ -20,7 +20,6 @@ Public Class frm_desconsidera
         If linguas = "Français" Then
             Me.Text = "Mépris"
         End If
-        Dim linha As String = ""
         ' ofalso is read from index 1, and a zero contafalsos leaves the list empty.
         For n As Integer = 1 To contafalsos
             lista.Items.Add(ofalso(n))

@@ -88,9 +88,9 @@ Public Class frm_indexador
         t_doc.Text = "20348720915267jt81241064yc0ky30cyq304cthqupkt8chqptq084htc0qht"
         t_doc.SaveFile("C:\docs\indices\bases.dat", RichTextBoxStreamType.PlainText)
         t_doc.Text = ""
-        Dim x1 As String
-        Dim x2 As String
-        Dim x3 As String
+        Dim posini As String
+        Dim num_dados As String
+        Dim posfim As String
         Dim cont As Integer
         Dim i As Integer
         Dim arquivo_d As String
@@ -99,7 +99,7 @@ Public Class frm_indexador
         cont = 0
         ind_indexados = 0
 
-        x2 = "00"
+        num_dados = "00"
 
         arquivo_d = ""
         t_ind.Text = ""
@@ -118,9 +118,9 @@ Public Class frm_indexador
                 ' Start offset is 1-based and taken before the text is appended; the end offset
                 ' below is taken after, so together they span the document inclusively. Padding
                 ' gives seven digits, e.g. 4520 becomes "0004520".
-                x1 = Microsoft.VisualBasic.Right("0000000" & Format(Len(t_doc.Text) + 1), 7)
+                posini = Microsoft.VisualBasic.Right("0000000" & Format(Len(t_doc.Text) + 1), 7)
                 Call abre(i)
-                x3 = Microsoft.VisualBasic.Right("0000000" & Format(Len(t_doc.Text)), 7)
+                posfim = Microsoft.VisualBasic.Right("0000000" & Format(Len(t_doc.Text)), 7)
 
                 ' Past 1,500,000 characters the buffer is saved and cleared, so offsets restart at
                 ' 1 in the next data file. The document that crossed the limit stays whole in the
@@ -139,12 +139,12 @@ Public Class frm_indexador
                 End If
 
                 ' Each entry is two-digit data file number plus seven-digit start, then file
-                ' number plus end, then path, e.g. "[000000001 000004520 C:\docs\a.doc]". x2 is
+                ' number plus end, then path, e.g. "[000000001 000004520 C:\docs\a.doc]". num_dados is
                 ' updated only after writing, so a document that triggered a flush points to the
                 ' file just saved.
-                t_ind.Text = t_ind.Text + "[" + x2 + x1 + " " + x2 + x3 + " " + arquivo_d + "]" & vbCrLf
+                t_ind.Text = t_ind.Text + "[" + num_dados + posini + " " + num_dados + posfim + " " + arquivo_d + "]" & vbCrLf
                 t_ind.Refresh()
-                x2 = Microsoft.VisualBasic.Right("00" & Format(cont), 2)
+                num_dados = Microsoft.VisualBasic.Right("00" & Format(cont), 2)
             End If
         Next
         If Len(t_doc.Text) > 0 Then
@@ -154,9 +154,9 @@ Public Class frm_indexador
         End If
         ' The header "[[NN]]{{NNNNNN}}" holds the last data file number and the indexed count.
         ' Load reads it back by these exact widths.
-        t_ind.Text = "[[" + x2 + "]]" + "{{" + Microsoft.VisualBasic.Right("000000" & Format(ind_indexados), 6) + "}}" & vbCrLf + t_ind.Text
+        t_ind.Text = "[[" + num_dados + "]]" + "{{" + Microsoft.VisualBasic.Right("000000" & Format(ind_indexados), 6) + "}}" & vbCrLf + t_ind.Text
         ' As Load does: processing reads ind_arquivos as this number, not the count of files listed.
-        ind_arquivos = Val(x2)
+        ind_arquivos = Val(num_dados)
         File.WriteAllText("C:\docs\indices\indice.dat", t_ind.Text)
         info.Text = "Arquivos indexados"
 

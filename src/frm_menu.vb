@@ -150,10 +150,7 @@ Public Class frm_menu
     End Sub
 
     Private Sub ConverterPDFParaTxtToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim sngReturnValue As Integer
-
-        sngReturnValue = _
-                Shell(System.Windows.Forms.Application.StartupPath & _
+        Shell(System.Windows.Forms.Application.StartupPath & _
                 "\pdftotext.exe", _
                 AppWinStyle.MinimizedFocus, _
                 False)
@@ -739,8 +736,7 @@ Public Class frm_menu
                 Clipboard.SetText(arquivo)    'coloca o nome do arquivo selecionado na área de transferência para ser colado no lugar que for solicitado
                 MsgBox("Arquivos PDF precisam ser convertidos em TXT . Iniciando a conversão ... ", MsgBoxStyle.OkOnly, nome_aplicacao)
 
-                Dim sngReturnValue As Integer
-                sngReturnValue = Shell(Application.StartupPath & "\pdftotext.exe", AppWinStyle.MinimizedFocus, False)
+                Shell(Application.StartupPath & "\pdftotext.exe", AppWinStyle.MinimizedFocus, False)
                 Call Sleep(1200)
 
                 SendKeys.SendWait("%O")
@@ -765,7 +761,7 @@ Public Class frm_menu
 
     Public Sub FileMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileMenu.Click
 
-        Dim wodServicos As Object
+        Dim objword As Object
         Dim dr As DialogResult
         Dim orr As OpenFileDialog
         Dim arquivo As String
@@ -782,13 +778,13 @@ Public Class frm_menu
                 Exit Sub
             End If
 
-            wodServicos = CreateObject("Word.Application")
+            objword = CreateObject("Word.Application")
 
-            wodServicos.Documents.Open(arquivo, Missing.Value, True)
+            objword.Documents.Open(arquivo, Missing.Value, True)
 
-            ortf.Text = wodServicos.activedocument.Content.Text
-            wodServicos.Quit()
-            wodServicos = Nothing
+            ortf.Text = objword.activedocument.Content.Text
+            objword.Quit()
+            objword = Nothing
 
 
             Dim tam As String

@@ -18,7 +18,7 @@ Public Class frm_texto
     ''' <summary>
     ''' The window title is used as the document path, so it must hold that path when this runs.
     ''' </summary>
-    Sub aa()
+    Sub carrega_texto()
         Dim arq As String
         arq = Me.Text
         newWord = New Word.ApplicationClass
