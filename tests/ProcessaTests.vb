@@ -9,7 +9,7 @@ Public Class ProcessaTests
 
     ''' <summary>The profile's engines: all but Bing, Blekko and Google Acadêmico, which read the page
     ''' through DomDocument (Mono has none) and find nothing.</summary>
-    Private Shared Function Caixas() As CheckBox()
+    Private Shared Function CaixasDoPerfil() As CheckBox()
         Dim b = Forms.frm_buscadores
         Return {b.cklycos, b.ckyahoo, b.ckduck, b.ckalhea, b.ckentire, b.ckgoogle, b.ckweb, b.ckmyweb, b.ckaol,
                 b.ckwow, b.ckcontenko, b.ckstart, b.ckask, b.ckixquick, b.ckyahoomx}
@@ -17,10 +17,10 @@ Public Class ProcessaTests
 
     Private Shared Function Todas() As CheckBox()
         Dim b = Forms.frm_buscadores
-        Return Caixas().Concat({b.ckbing, b.ckblekko, b.ckgooglea, b.cklocal}).ToArray()
+        Return CaixasDoPerfil().Concat({b.ckbing, b.ckblekko, b.ckgooglea, b.cklocal}).ToArray()
     End Function
 
-    ''' <summary>Each checked engine's total of results, in the order of Caixas.</summary>
+    ''' <summary>Each checked engine's total of results, in the order of CaixasDoPerfil.</summary>
     Private Shared Function Contadores() As String()
         Dim b = Forms.frm_buscadores
         Return {b.info1, b.info2, b.info3, b.info4, b.info6, b.info7, b.info9, b.info10, b.info11,
@@ -127,7 +127,7 @@ Public Class ProcessaTests
         Dim marcadas = Todas().Select(Function(k) k.Checked).ToArray()
         Dim textos = {c.quantasbuscar.Text, c.quantaspular.Text, c.considerarresumo.Text, c.cmb_rigor.Text, c.cmb_parada.Text}
         Dim desligar = c.ck_desligar.Checked
-        For Each k In Todas() : k.Checked = Caixas().Contains(k) : Next
+        For Each k In Todas() : k.Checked = CaixasDoPerfil().Contains(k) : Next
         Forms.frm_arquivos.gg.Rows.Clear()
         Mensagens.Clear()
         Try
@@ -364,20 +364,20 @@ Public Class ProcessaTests
 
                 ' No engine, then four (the local index, unchecked, would count as five).
                 avisa({})
-                avisa(Caixas().Take(4).ToArray())
+                avisa(CaixasDoPerfil().Take(4).ToArray())
 
                 ' Delete removes the clicked file; the first one, under 10 characters, is refused.
                 Dim fila = Forms.frm_arquivos.gg
                 Tecla(fila, 1, "Delete")
                 Assert.Equal({curto}, Coluna(fila, 3))
-                avisa(Caixas().Take(5).ToArray())
+                avisa(CaixasDoPerfil().Take(5).ToArray())
 
                 ' With the queue empty. The key is raised here: on a screen with no window manager, the
                 ' message box closed by the test leaves no window with the keyboard's focus.
                 fila.CurrentCell = fila.Item(0, 0)
                 Tecla(fila, Keys.Delete)
                 Assert.Equal(0, fila.RowCount)
-                avisa(Caixas())
+                avisa(CaixasDoPerfil())
 
                 Assert.Equal({"Precisa ter no mínimo 5 buscadores ! Selecione mais alguns ...", "Precisa ter no mínimo 5 buscadores ! Selecione mais alguns ...",
                               "Escolha um arquivo !!!", "Insira um arquivo !"}, avisos)

@@ -144,7 +144,7 @@ Namespace Microsoft.Office.Interop.Word
                         Case "plain" : g.F = Formato.Padrao
                         Case "b" : g.F.Negrito = Not temNum OrElse num <> 0
                         Case "ul", "ulnone", "uld", "uldb", "ulw" : g.F.Sublinhado = palavra <> "ulnone" AndAlso (Not temNum OrElse num <> 0)
-                        Case "fs" : g.F.Tamanho = If(temNum, num / 2, 12)
+                        Case "fs" : g.F.Tamanho = If(temNum, num / 2, Formato.Padrao.Tamanho)
                         Case "cf" : g.F.Cor = If(num < cores.Count, cores(num), Formato.Auto)
                         Case "red" : cor += num : temCor = True
                         Case "green" : cor += num << 8 : temCor = True
